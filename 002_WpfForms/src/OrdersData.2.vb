@@ -1,0 +1,2 @@
+Partial Public Class OrdersData
+End Class
