@@ -1,6 +1,6 @@
 Imports System.Data
-Imports MigraDoc.Rendering
-Imports MigraDoc.DocumentObjectModel
+Imports MigraDocCore.Rendering
+Imports MigraDocCore.DocumentObjectModel
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.Windows.Forms
 
@@ -63,6 +63,50 @@ Public Class NorthwindData
                 xlApp.Visible = True
                 xlApp = Nothing
                 xlSheet = Nothing
+            End If
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Same choices as ExportToExcel: "One" writes the selected row as a table of label/value
+    ''' pairs, "Many" the whole grid as a table under a bold header row. Nothing happens when the
+    ''' grid has no columns.
+    ''' </summary>
+    Public Sub ExportToWord(ByVal Type As String, ByVal Head As String, ByVal Grid As DataGridView)
+        Try
+            If Grid.ColumnCount > 0 Then
+                ' CREATE OBJECTS
+                Dim wdApp As Word.Application
+                wdApp = CreateObject("Word.Application")
+                wdApp.Visible = False
+                Dim wdDoc As Word.Document = wdApp.Documents.Add
+
+                ' ADD HEADER
+                Dim wdHead As Word.Paragraph = wdDoc.Paragraphs.Add
+                wdHead.Range.Text = Head
+                wdHead.Range.Font.Bold = True
+                Dim wdTable As Word.Table
+                ' print a single record
+                If Type = "One" Then
+                    wdTable = wdDoc.Tables.Add(wdDoc.Paragraphs.Add.Range, Grid.ColumnCount, 2)
+                    For j As Integer = 0 To Grid.ColumnCount - 1
+                        wdTable.Cell(j + 1, 1).Range.Text = Grid.Columns(j).HeaderText
+                        wdTable.Cell(j + 1, 2).Range.Text = Convert.ToString(Grid.SelectedRows.Item(0).Cells(j).Value)
+                    Next
+                    ' print one or more records
+                ElseIf Type = "Many" Then
+                    wdTable = wdDoc.Tables.Add(wdDoc.Paragraphs.Add.Range, Grid.RowCount + 1, Grid.ColumnCount)
+                    For k As Integer = 0 To Grid.ColumnCount - 1
+                        wdTable.Cell(1, k + 1).Range.Text = Grid.Columns(k).HeaderText
+                        wdTable.Cell(1, k + 1).Range.Font.Bold = True
+                        For j As Integer = 0 To Grid.RowCount - 1
+                            wdTable.Cell(j + 2, k + 1).Range.Text = Convert.ToString(Grid.Rows(j).Cells(k).Value)
+                        Next
+                    Next
+                End If
+                wdApp.Visible = True
+                wdApp = Nothing
             End If
         Catch
         End Try

@@ -382,11 +382,11 @@ Public Class frmOrders3
             ' An empty box gives an ID of 0.
             .OrderID = If(Not String.IsNullOrEmpty(nudOrderID.Text), Convert.ToInt32(nudOrderID.Value), 0)
             .CustomerID = If(Not String.IsNullOrEmpty(cbCustomerID.SelectedValue.ToString()), cbCustomerID.SelectedValue.ToString(), Nothing)
-            .EmployeeID = If(Not String.IsNullOrEmpty(cbEmployeeID.SelectedValue.ToString()), TryCast(cbEmployeeID.SelectedValue, Integer?), Nothing)
+            .EmployeeID = If(Not String.IsNullOrEmpty(cbEmployeeID.SelectedValue.ToString()), CType(cbEmployeeID.SelectedValue, Integer?), Nothing)
             .OrderDate = If(Not String.IsNullOrEmpty(dtpOrderDate.Text), CType(dtpOrderDate.Text, Date?), Nothing)
             .RequiredDate = If(Not String.IsNullOrEmpty(dtpRequiredDate.Text), CType(dtpRequiredDate.Text, Date?), Nothing)
             .ShippedDate = If(Not String.IsNullOrEmpty(dtpShippedDate.Text), CType(dtpShippedDate.Text, Date?), Nothing)
-            .ShipVia = If(Not String.IsNullOrEmpty(cbShipVia.SelectedValue.ToString()), TryCast(cbShipVia.SelectedValue, Integer?), Nothing)
+            .ShipVia = If(Not String.IsNullOrEmpty(cbShipVia.SelectedValue.ToString()), CType(cbShipVia.SelectedValue, Integer?), Nothing)
             .Freight = If(Not String.IsNullOrEmpty(nudFreight.Text), CType(nudFreight.Value, Decimal?), Nothing)
             .ShipName = If(Not String.IsNullOrEmpty(tbShipName.Text), tbShipName.Text, Nothing)
             .ShipAddress = If(Not String.IsNullOrEmpty(tbShipAddress.Text), tbShipAddress.Text, Nothing)

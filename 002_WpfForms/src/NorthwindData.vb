@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.Windows
 Imports System.IO
 Imports System.Windows.Controls
-Imports MigraDoc.DocumentObjectModel
+Imports MigraDocCore.DocumentObjectModel
 ''' <summary>
 ''' Turns a DataGrid, or one of its rows, into a DataTable and sends it to an Excel worksheet or a
 ''' PDF report.
@@ -92,7 +92,7 @@ Public Class NorthwindData
             Dim t As New PDFform(table, Head, Type)
             Dim document As Document = t.CreateDocument()
             document.UseCmykColor = True
-            Dim pdfcreate As New MigraDoc.Rendering.PdfDocumentRenderer(True)
+            Dim pdfcreate As New MigraDocCore.Rendering.PdfDocumentRenderer(True)
             pdfcreate.Document = document
             pdfcreate.RenderDocument()
             ' The name comes from the current second and millisecond. For example, 42 and 7 give
