@@ -188,13 +188,13 @@ Public Class Order_DetailsData
     End Function
 
     ''' <summary>
-    ''' A row added since the last AcceptChanges is removed outright, while an accepted row is only
-    ''' marked Deleted. No match throws.
+    ''' The row is removed outright, accepted or not, so no row marked Deleted is left for the
+    ''' queries to read. No match throws.
     ''' </summary>
     Public Function Delete(ByVal clsOrder_Details As Order_Details) As Boolean
         Dim rowDelete As DataRow() = frmMain.Order_Details.Select("ID = " & clsOrder_Details.ID)
 
-        rowDelete(0).Delete()
+        frmMain.Order_Details.Rows.Remove(rowDelete(0))
         Return True
     End Function
 
@@ -202,7 +202,9 @@ Public Class Order_DetailsData
         ' The brackets are needed because the column name contains spaces.
         Dim rowDelete As DataRow() = frmMain.Order_Details.Select("[Order I D] = " & OrderID)
 
-        rowDelete(0).Delete()
+        For Each rowLine As DataRow In rowDelete
+            frmMain.Order_Details.Rows.Remove(rowLine)
+        Next
         Return True
     End Function
 

@@ -44,6 +44,9 @@ Public Class frmOrders4
         Me.Cursor = Cursors.WaitCursor
         Try
             With gridCode
+                ' Mono's grid fails to size columns by their cells while it binds or swaps them, so
+                ' the sizing waits until the columns are in place.
+                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
                 ' Column 0 is the key and column 7 the amount, by the position of each column in
                 ' the bound data.
                 .DataSource = clsOrdersData.Open
@@ -66,6 +69,7 @@ Public Class frmOrders4
             LoadOrderDate_DateTimePicker(gridCode)
             LoadRequiredDate_DateTimePicker(gridCode)
             LoadShippedDate_DateTimePicker(gridCode)
+            gridCode.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
         Catch
         End Try

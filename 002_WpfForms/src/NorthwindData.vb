@@ -70,6 +70,56 @@ Public Class NorthwindData
     End Sub
 
 #End Region
+#Region "To Word"
+
+    ''' <summary>
+    ''' Same choices as ExportToExcel: "One" writes the row at RowNum as a table of header/value
+    ''' pairs, "Many" the whole grid as a table under a bold header row. Any other value gives a
+    ''' document holding only the title.
+    ''' </summary>
+    Public Sub ExportToWord(Type As String, Head As String, Grid As DataGrid, GridRow As DataRowView, RowNum As Integer)
+        Try
+            Dim Data As DataTable
+            If Type = "One" Then
+                Data = DataGridRow_To_DataTable(Grid, GridRow, Head, RowNum, 0)
+            Else
+                Data = DataGrid_To_DataTable(Grid, Head, 0)
+            End If
+            ' A grid with no columns opens no Word instance at all.
+            If Data.Columns.Count > 0 Then
+                Dim wdapp As Word.Application = CType(CreateObject("Word.Application"), Word.Application)
+                wdapp.Visible = False
+                Dim wddoc As Word.Document = wdapp.Documents.Add
+                Dim wdhead As Word.Paragraph = wddoc.Paragraphs.Add
+                wdhead.Range.Text = Head
+                wdhead.Range.Font.Bold = True
+                If Type = "One" Then
+                    ' One table row per field, with the name in the first cell and the value in the second.
+                    Dim wdtable As Word.Table = wddoc.Tables.Add(wddoc.Paragraphs.Add.Range, Data.Rows.Count, 2)
+                    For i As Integer = 0 To Data.Rows.Count - 1
+                        wdtable.Cell(i + 1, 1).Range.Text = Data.Rows(i)(0).ToString()
+                        wdtable.Cell(i + 1, 2).Range.Text = Data.Rows(i)(1).ToString()
+                    Next
+                ElseIf Type = "Many" Then
+                    ' The headers fill the first table row and the data starts directly below it.
+                    Dim wdtable As Word.Table = wddoc.Tables.Add(wddoc.Paragraphs.Add.Range, Data.Rows.Count + 1, Data.Columns.Count)
+                    For c As Integer = 0 To Data.Columns.Count - 1
+                        wdtable.Cell(1, c + 1).Range.Text = Data.Columns(c).ColumnName
+                        wdtable.Cell(1, c + 1).Range.Font.Bold = True
+                        For r As Integer = 0 To Data.Rows.Count - 1
+                            wdtable.Cell(r + 2, c + 1).Range.Text = Data.Rows(r)(c).ToString()
+                        Next
+                    Next
+                End If
+                ' Word is shown only after the document is filled.
+                wdapp.Visible = True
+                wdapp = Nothing
+            End If
+        Catch
+        End Try
+    End Sub
+
+#End Region
 #Region "To Pdf"
 
     Public Sub ExportToPdf(Type As String, Head As String, Grid As DataGrid, GridRow As DataRowView, RowNum As Integer)

@@ -840,7 +840,7 @@ Public Class Order_DetailsData
         rowReplace(0).Item("Quantity") = clsOrder_DetailsNew.Quantity
         rowReplace(0).Item("Discount") = clsOrder_DetailsNew.Discount
         ' Accepting the row makes it Unchanged, so GetChanges no longer reports it as new or
-        ' modified. A later Delete then only marks it Deleted instead of removing it from Rows.
+        ' modified.
         rowReplace(0).AcceptChanges()
         Update = True
         ' Edit details end
@@ -852,10 +852,9 @@ Public Class Order_DetailsData
         ' If no current row has the ID, the array is empty and index 0 throws
         ' IndexOutOfRangeException, so the method either returns True or throws.
         rowDelete = Main.Order_Details.Select("ID = " & clsOrder_Details.ID)
-        ' A row still in Added state, as Add and Add_Records leave rows, is removed from Rows at
-        ' once. A row already accepted, as Update leaves it, is only marked Deleted. It stays in
-        ' Rows until AcceptChanges, and Select_Record reads every row in Rows.
-        rowDelete(0).Delete()
+        ' The row is removed from Rows outright, accepted or not, because Select_Record reads
+        ' every row in Rows.
+        Main.Order_Details.Rows.Remove(rowDelete(0))
         Delete = True
         ' Delete details end
     End Function
@@ -864,10 +863,12 @@ Public Class Order_DetailsData
         ' Delete details begin
         Dim rowDelete() As DataRow
         ' The brackets are required because the column name contains spaces; without them the
-        ' filter expression fails to parse. Select skips rows already marked Deleted. If the order
-        ' has no current lines, index 0 throws IndexOutOfRangeException.
+        ' filter expression fails to parse. Select skips rows already marked Deleted. Every line of
+        ' the order is deleted; an order without lines deletes nothing.
         rowDelete = Main.Order_Details.Select("[Order I D] = " & OrderID)
-        rowDelete(0).Delete()
+        For Each rowLine As DataRow In rowDelete
+            Main.Order_Details.Rows.Remove(rowLine)
+        Next
         Delete = True
         ' Delete details end
     End Function

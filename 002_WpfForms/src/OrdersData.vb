@@ -1,36 +1,36 @@
 Partial Public Class OrdersData
   Public Sub Create_Table()
     ' Call this once, before Add_Records. Adding an existing column name again throws.
-    Orders.Columns.Add("Order I D", GetType(Integer))
-    Orders.Columns.Add("Customer I D", GetType(String))
-    Orders.Columns.Add("Employee I D", GetType(Integer))
-    Orders.Columns.Add("Order Date", GetType(Date))
-    Orders.Columns.Add("Required Date", GetType(Date))
-    Orders.Columns.Add("Shipped Date", GetType(Date))
-    Orders.Columns.Add("Ship Via", GetType(Integer))
-    Orders.Columns.Add("Freight", GetType(Decimal))
-    Orders.Columns.Add("Ship Name", GetType(String))
-    Orders.Columns.Add("Ship Address", GetType(String))
-    Orders.Columns.Add("Ship City", GetType(String))
-    Orders.Columns.Add("Ship Region", GetType(String))
-    Orders.Columns.Add("Ship Postal Code", GetType(String))
-    Orders.Columns.Add("Ship Country", GetType(String))
+    Main.Orders.Columns.Add("Order I D", GetType(Integer))
+    Main.Orders.Columns.Add("Customer I D", GetType(String))
+    Main.Orders.Columns.Add("Employee I D", GetType(Integer))
+    Main.Orders.Columns.Add("Order Date", GetType(Date))
+    Main.Orders.Columns.Add("Required Date", GetType(Date))
+    Main.Orders.Columns.Add("Shipped Date", GetType(Date))
+    Main.Orders.Columns.Add("Ship Via", GetType(Integer))
+    Main.Orders.Columns.Add("Freight", GetType(Decimal))
+    Main.Orders.Columns.Add("Ship Name", GetType(String))
+    Main.Orders.Columns.Add("Ship Address", GetType(String))
+    Main.Orders.Columns.Add("Ship City", GetType(String))
+    Main.Orders.Columns.Add("Ship Region", GetType(String))
+    Main.Orders.Columns.Add("Ship Postal Code", GetType(String))
+    Main.Orders.Columns.Add("Ship Country", GetType(String))
 
   End Sub
   Public Sub Add_Records()
     ' Each value fills the column at the same position, so this order must match Create_Table. The
     ' column types convert the date strings to Date and the Double literals to Decimal. A value
     ' that cannot be converted makes Rows.Add throw.
-    Orders.Rows.Add(New Object() {10251, "VICTE", 3, "1996-07-08 00:00:00.000", "1996-08-05 00:00:00.000", "1996-07-31 00:00:00.000", 1, 41.34, "Victuailles en stock", "2, rue du Commerce", "Lyon", "", "69004", "France"})
-    Orders.Rows.Add(New Object() {10252, "TOMSP", 4, "1996-07-09 00:00:00.000", "1996-07-09 00:00:00.000", "1996-07-11 00:00:00.000", 2, 51.3, "Suprêmes délices", "Boulevard Tirou, 255", "Charleroi", "", "B-6000", "Belgium"})
-    Orders.Rows.Add(New Object() {10253, "HANAR", 3, "1996-07-10 00:00:00.000", "1996-07-24 00:00:00.000", "1996-07-16 00:00:00.000", 2, 58.17, "Hanari Carnes", "Rua do Paço, 67", "Rio de Janeiro", "RJ", "05454-876", "Brazil"})
-    Orders.Rows.Add(New Object() {10254, "CHOPS", 5, "1996-07-11 00:00:00.000", "1996-08-08 00:00:00.000", "1996-07-23 00:00:00.000", 2, 22.98, "Chop-suey Chinese", "Hauptstr. 31", "Bern", "", "3012", "Switzerland"})
-    Orders.Rows.Add(New Object() {10255, "SIMOB", 9, "1996-07-12 00:00:00.000", "1996-08-09 00:00:00.000", "1996-07-15 00:00:00.000", 3, 148.33, "Richter Supermarkt", "Starenweg 5", "Genève", "", "1204", "Switzerland"})
-    Orders.Rows.Add(New Object() {10256, "WELLI", 3, "1996-07-15 00:00:00.000", "1996-08-12 00:00:00.000", "1996-07-17 00:00:00.000", 2, 13.97, "Wellington Importadora", "Rua do Mercado, 12", "Resende", "SP", "08737-363", "Brazil"})
-    Orders.Rows.Add(New Object() {10257, "HILAA", 4, "2012-12-31 00:00:00.000", "2012-12-15 00:00:00.000", "2012-12-08 00:00:00.000", 3, 81.19, "HILARION-Abastos", "Carrera 22 con Ave. Carlos Soublette #8-35", "San Cristóbal", "Táchira", "5022", "Venezuela"})
-    Orders.Rows.Add(New Object() {10258, "ERNSH", 1, "1996-07-17 00:00:00.000", "1996-08-14 00:00:00.000", "1996-07-23 00:00:00.000", 1, 140.51, "Ernst Handel", "Kirchgasse 6", "Graz", "", "8010", "Austria"})
-    Orders.Rows.Add(New Object() {10259, "CENTC", 4, "1996-07-18 00:00:00.000", "1996-08-15 00:00:00.000", "1996-07-25 00:00:00.000", 3, 3.25, "Centro comercial Moctezuma", "Sierras de Granada 9993", "México D.F.", "", "05022", "Mexico"})
-    Orders.Rows.Add(New Object() {10260, "OTTIK", 4, "1996-07-19 00:00:00.000", "1996-08-16 00:00:00.000", "1996-07-29 00:00:00.000", 1, 10260.0R, "Ottilies Käseladen", "Mehrheimerstr. 369", "Köln", "", "50739", "Germany"})
+    Main.Orders.Rows.Add(New Object() {10251, "VICTE", 3, "1996-07-08 00:00:00.000", "1996-08-05 00:00:00.000", "1996-07-31 00:00:00.000", 1, 41.34, "Victuailles en stock", "2, rue du Commerce", "Lyon", "", "69004", "France"})
+    Main.Orders.Rows.Add(New Object() {10252, "TOMSP", 4, "1996-07-09 00:00:00.000", "1996-07-09 00:00:00.000", "1996-07-11 00:00:00.000", 2, 51.3, "Suprêmes délices", "Boulevard Tirou, 255", "Charleroi", "", "B-6000", "Belgium"})
+    Main.Orders.Rows.Add(New Object() {10253, "HANAR", 3, "1996-07-10 00:00:00.000", "1996-07-24 00:00:00.000", "1996-07-16 00:00:00.000", 2, 58.17, "Hanari Carnes", "Rua do Paço, 67", "Rio de Janeiro", "RJ", "05454-876", "Brazil"})
+    Main.Orders.Rows.Add(New Object() {10254, "CHOPS", 5, "1996-07-11 00:00:00.000", "1996-08-08 00:00:00.000", "1996-07-23 00:00:00.000", 2, 22.98, "Chop-suey Chinese", "Hauptstr. 31", "Bern", "", "3012", "Switzerland"})
+    Main.Orders.Rows.Add(New Object() {10255, "SIMOB", 9, "1996-07-12 00:00:00.000", "1996-08-09 00:00:00.000", "1996-07-15 00:00:00.000", 3, 148.33, "Richter Supermarkt", "Starenweg 5", "Genève", "", "1204", "Switzerland"})
+    Main.Orders.Rows.Add(New Object() {10256, "WELLI", 3, "1996-07-15 00:00:00.000", "1996-08-12 00:00:00.000", "1996-07-17 00:00:00.000", 2, 13.97, "Wellington Importadora", "Rua do Mercado, 12", "Resende", "SP", "08737-363", "Brazil"})
+    Main.Orders.Rows.Add(New Object() {10257, "HILAA", 4, "2012-12-31 00:00:00.000", "2012-12-15 00:00:00.000", "2012-12-08 00:00:00.000", 3, 81.19, "HILARION-Abastos", "Carrera 22 con Ave. Carlos Soublette #8-35", "San Cristóbal", "Táchira", "5022", "Venezuela"})
+    Main.Orders.Rows.Add(New Object() {10258, "ERNSH", 1, "1996-07-17 00:00:00.000", "1996-08-14 00:00:00.000", "1996-07-23 00:00:00.000", 1, 140.51, "Ernst Handel", "Kirchgasse 6", "Graz", "", "8010", "Austria"})
+    Main.Orders.Rows.Add(New Object() {10259, "CENTC", 4, "1996-07-18 00:00:00.000", "1996-08-15 00:00:00.000", "1996-07-25 00:00:00.000", 3, 3.25, "Centro comercial Moctezuma", "Sierras de Granada 9993", "México D.F.", "", "05022", "Mexico"})
+    Main.Orders.Rows.Add(New Object() {10260, "OTTIK", 4, "1996-07-19 00:00:00.000", "1996-08-16 00:00:00.000", "1996-07-29 00:00:00.000", 1, 10260.0R, "Ottilies Käseladen", "Mehrheimerstr. 369", "Köln", "", "50739", "Germany"})
   End Sub
   Function SelectAll() As DataTable
     Dim yt As New DataTable
@@ -55,10 +55,10 @@ Partial Public Class OrdersData
     ' These are inner joins, so an order is left out if its customer, employee or shipper has no
     ' match. A key that appears twice in a lookup table repeats the order. A DBNull join key makes
     ' Field(Of Integer) throw.
-    Dim z = From rowOrders In Orders _
+    Dim z = From rowOrders In Main.Orders _
                 Join rowCustomers In Customers On rowOrders.Field(Of String)("Customer I D") Equals rowCustomers.Field(Of String)("Customer I D") _
                 Join rowEmployees In Employees On rowOrders.Field(Of Integer)("Employee I D") Equals rowEmployees.Field(Of Integer)("Employee I D") _
-                Join rowShippers In Shippers On rowOrders.Field(Of Integer)("Ship Via") Equals rowShippers.Field(Of Integer)("Shipper I D") _
+                Join rowShippers In Shippers On rowOrders.Field(Of Integer)("Ship Via") Equals rowShippers.Field(Of Integer)("ShipperID") _
                 Select rowOrders, rowCustomers, rowEmployees, rowShippers
 
     For Each i In z

@@ -452,7 +452,7 @@ Public Class frmOrders
     nudOrderID.Text = (From dr As DataRow In Main.Orders Select Convert.ToInt32(dr("Order I D"))).Max + 1
     Order_Details.LoadGrid(False)
     ' The line items are hidden while adding, because the new order has no ID in the database yet.
-    pnlDetail.Visibility = Windows.Visibility.Collapsed
+    pnlDetail.Visibility = System.Windows.Visibility.Collapsed
 
   End Sub
 
@@ -464,7 +464,7 @@ Public Class frmOrders
     GetData()
     IsReadOnlyRecord(True)
     cbCustomerID.Focus()
-    pnlDetail.Visibility = Windows.Visibility.Visible
+    pnlDetail.Visibility = System.Windows.Visibility.Visible
 
   End Sub
 
@@ -477,7 +477,7 @@ Public Class frmOrders
     ' Passing False disables the fields, so the order shown cannot be changed before the delete is
     ' confirmed.
     IsReadOnlyRecord(False)
-    pnlDetail.Visibility = Windows.Visibility.Collapsed
+    pnlDetail.Visibility = System.Windows.Visibility.Collapsed
 
   End Sub
 

@@ -1,0 +1,29 @@
+Imports Xunit
+
+' Forms share frmMain's default instance, so the tests run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program as its start does: a new default instance of frmMain, shown, whose Load
+''' fills the six tables. Every screen reads frmMain's default instance, so each test begins anew.
+''' </summary>
+Friend Module Program
+    Friend Function StartMain() As frmMain
+        Global.WindowsForms.My.MyProject.Forms.frmMain = Nothing
+        Dim Main As frmMain = Global.WindowsForms.My.MyProject.Forms.frmMain
+        Main.Show()
+        Return Main
+    End Function
+
+    ''' <summary>Clicks a menu item of frmMain and returns the order screen that it opened.</summary>
+    Friend Function Open(Of T As Form)(Main As frmMain, Item As ToolStripMenuItem) As T
+        Item.PerformClick()
+        Application.DoEvents()
+        Return Main.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    Friend Function Ids(Grid As DataGridView) As Integer()
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(0).Value)).ToArray()
+    End Function
+End Module
+
