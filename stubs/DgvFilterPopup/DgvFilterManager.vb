@@ -26,7 +26,6 @@ Public Class DgvFilterManager
     Private Sub AddMenu(ByVal Column As DataGridViewColumn)
         Dim Menu As New ContextMenuStrip
         AddHandler Menu.Opening, Sub(sender, e) FillMenu(Menu, Column)
-        AddHandler Menu.ItemClicked, Sub(sender, e) ApplyFilter(Column, e.ClickedItem.Tag)
         Column.HeaderCell.ContextMenuStrip = Menu
     End Sub
 
@@ -51,14 +50,15 @@ Public Class DgvFilterManager
     ' The values are read from the whole table, so a column already filtered still offers the others.
     Private Sub FillMenu(ByVal Menu As ContextMenuStrip, ByVal Column As DataGridViewColumn)
         Menu.Items.Clear()
-        Menu.Items.Add(ShowAll).Tag = Nothing
+        Menu.Items.Add(ShowAll, Nothing, Sub(sender, e) ApplyFilter(Column, Nothing))
         Dim Table As DataTable = BoundTable()
         If Table Is Nothing OrElse Not Table.Columns.Contains(Column.DataPropertyName) Then Return
         Dim Values = (From Row As DataRow In Table.Rows Where Row.RowState <> DataRowState.Deleted
                       Select Row(Column.DataPropertyName)).Distinct().OrderBy(Function(Value) If(IsDBNull(Value), Nothing, Value), Comparer(Of Object).Create(AddressOf Comparer.Default.Compare))
         For Each Value As Object In Values
             Dim Text As String = If(TypeOf Value Is IFormattable, CType(Value, IFormattable).ToString(Column.DefaultCellStyle.Format, Nothing), Convert.ToString(Value))
-            Menu.Items.Add(If(Text = "", "(Blank)", Text)).Tag = Value
+            Dim Choice As Object = Value
+            Menu.Items.Add(If(Text = "", "(Blank)", Text), Nothing, Sub(sender, e) ApplyFilter(Column, Choice))
         Next
     End Sub
 

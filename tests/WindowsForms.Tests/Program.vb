@@ -22,6 +22,16 @@ Friend Module Program
         Return Main.MdiChildren.OfType(Of T)().Last()
     End Function
 
+    ''' <summary>
+    ''' Clicks a toolbar item as the mouse does: its ToolStrip raises ItemClicked, which the screens
+    ''' handle, then the item raises Click. Mono's PerformClick raises only the second.
+    ''' </summary>
+    Friend Sub Click(Item As ToolStripItem)
+        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(Item.Owner, {New ToolStripItemClickedEventArgs(Item)})
+        Item.PerformClick()
+    End Sub
+
     Friend Function Ids(Grid As DataGridView) As Integer()
         Return Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(0).Value)).ToArray()
     End Function
