@@ -262,10 +262,12 @@ Partial Public Class OrdersData
         Return Main.Orders.AsEnumerable().First(Function(rowOrders) rowOrders.Field(Of Int32)("Order I D") = OrderID)
     End Function
 
+    ' Values in column order; Nothing becomes DBNull, since a row's ItemArray skips Nothing.
     Private Function Values(ByVal clsOrders As Orders) As Object()
         With clsOrders
             Return New Object() {.OrderID, .CustomerID, .EmployeeID, .OrderDate, .RequiredDate, .ShippedDate, .ShipVia,
-                                 .Freight, .ShipName, .ShipAddress, .ShipCity, .ShipRegion, .ShipPostalCode, .ShipCountry}
+                                 .Freight, .ShipName, .ShipAddress, .ShipCity, .ShipRegion, .ShipPostalCode, .ShipCountry
+                                }.Select(Function(Value) If(Value, DBNull.Value)).ToArray()
         End With
     End Function
 

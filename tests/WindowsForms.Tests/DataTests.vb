@@ -43,6 +43,9 @@ Public Class DataTests
         Assert.True(Data.Update(New Orders With {.OrderID = 10261}, Stored))
         Dim Shown As DataRow = Data.SelectAll().Select("[Order I D] = 10261").Single()
         Assert.Equal({"Alfreds Futterkiste", "Nancy", "Federal Shipping", "Hamburg"}, {Shown("Customer I D"), Shown("Employee I D"), Shown("Ship Via"), Shown("Ship City")})
+        Stored.Freight = Nothing
+        Data.Update(New Orders With {.OrderID = 10261}, Stored)
+        Assert.Null(Data.Select_Record(New Orders With {.OrderID = 10261}).Freight)
 
         Assert.True(Data.Delete(New Orders With {.OrderID = 10261}))
         Assert.Equal(10, Main.Orders.Rows.Count)
