@@ -54,7 +54,7 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub OpenAndSave_WriteEditsAddsAndDeletesBack_AndOpenDropsUnsavedEdits()
+    Public Sub OpenAndSave_WriteEditsAddsWithTheNextIdAndDeletesBack_AndOpenDropsUnsavedEdits()
         Dim Main = StartMain()
         Dim Grid As New DataGridView With {.BindingContext = New BindingContext()}
         Grid.DataSource = Main.clsOrdersData.Open()
@@ -62,7 +62,7 @@ Public Class DataTests
 
         Table.Rows(0)("Ship City") = "Paris"
         Table.Select("[Order I D] = 10252").Single().Delete()
-        Table.Rows.Add(10261, "ALFKI", 2, #1/2/1997#, Nothing, Nothing, 1, 9D, "Alfreds")
+        Table.Rows.Add(Nothing, "ALFKI", 2, #1/2/1997#, Nothing, Nothing, 1, 9D, "Alfreds")
         Assert.Equal("Lyon", Main.Orders.Rows(0)("Ship City"))
         Assert.Equal("Lyon", Main.clsOrdersData.Open().Rows(0)("Ship City"))
 
