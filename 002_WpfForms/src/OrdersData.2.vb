@@ -164,15 +164,15 @@ Partial Public Class OrdersData
             Case "Starts with..."
                 Return Function(item) Convert.ToString(Shown(item, sField)).Trim.ToLower.StartsWith(sValue.Trim.ToLower)
             Case "Equals"
-                Return Function(item) Compare(Shown(item, sField), sValue) = 0
+                Return Function(item) (Compare(Shown(item, sField), sValue) = 0).GetValueOrDefault()
             Case "More than..."
-                Return Function(item) Compare(Shown(item, sField), sValue) > 0
+                Return Function(item) (Compare(Shown(item, sField), sValue) > 0).GetValueOrDefault()
             Case "Less than..."
-                Return Function(item) Compare(Shown(item, sField), sValue) < 0
+                Return Function(item) (Compare(Shown(item, sField), sValue) < 0).GetValueOrDefault()
             Case "Equal or more than..."
-                Return Function(item) Compare(Shown(item, sField), sValue) >= 0
+                Return Function(item) (Compare(Shown(item, sField), sValue) >= 0).GetValueOrDefault()
             Case "Equal or less than..."
-                Return Function(item) Compare(Shown(item, sField), sValue) <= 0
+                Return Function(item) (Compare(Shown(item, sField), sValue) <= 0).GetValueOrDefault()
         End Select
         Return Function(item) False
     End Function
@@ -192,11 +192,12 @@ Partial Public Class OrdersData
     End Function
 
     ' Text compares as the compiled filters do (binary); other values are compared after sValue is
-    ' converted to their type. An empty field never matches.
+    ' converted to their type as the compiled filters' CInt, CDec and CDate do. An empty field gives
+    ' Nothing, so it never matches.
     Private Shared Function Compare(ByVal Value As Object, ByVal sValue As String) As Integer?
         If IsDBNull(Value) Then Return Nothing
         If TypeOf Value Is String Then Return String.CompareOrdinal(CStr(Value), sValue)
-        Return Comparer.Default.Compare(Value, Convert.ChangeType(sValue, Value.GetType()))
+        Return Comparer.Default.Compare(Value, CTypeDynamic(sValue, Value.GetType()))
     End Function
 
     ''' <summary>

@@ -61,6 +61,18 @@ Public Class OrdersDataTests
     End Sub
 
     <Fact>
+    Public Sub Search_AnEmptyFieldDoesNotMatch_AndTheValueReadsAlikeForEveryCondition()
+        Load()
+        Main.Orders.Select("[Order I D] = 10256").Single()("Freight") = DBNull.Value
+
+        Assert.Equal({10259}, Ids(Main.clsOrdersData.Search("Freight", "Equals", "3.25")))
+        Assert.Equal({10259}, Ids(Main.clsOrdersData.Search("Freight", "Equal or less than...", "13.97")))
+        ' "Less than..." on Order I D is a compiled filter, "Equals" is not.
+        Assert.Equal({10254}, Ids(Main.clsOrdersData.Search("Order I D", "Equals", "10253.5")))
+        Assert.Equal({10251, 10252, 10253}, Ids(Main.clsOrdersData.Search("Order I D", "Less than...", "10253.5")))
+    End Sub
+
+    <Fact>
     Public Sub Search_AValueOfTheWrongTypeOrAnUnknownField_GivesAnEmptyTableOfSelectAllsShape()
         Load()
 
