@@ -21,7 +21,9 @@ Public Class CalendarCell
     End Sub
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' Mono's text box cell puts its own text box in as the grid's editing control, in place of
+        ' the picker that the grid made from EditType, so under Mono the base call is left out.
+        If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         Dim Picker As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
         ' An empty cell, such as the one of a new row, starts the picker on today.
         Picker.Value = If(TypeOf Me.Value Is Date, CDate(Me.Value), Date.Today)

@@ -48,7 +48,10 @@ Public Class frmOrders4
                 ' the sizing waits until the columns are in place.
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
                 ' Column 0 is the key and column 7 the amount, by the position of each column in
-                ' the bound data.
+                ' the bound data. The columns of an earlier binding go first, so that a reload
+                ' (Cancel, Enter) finds the same positions.
+                .DataSource = Nothing
+                .Columns.Clear()
                 .DataSource = clsOrdersData.Open
                 ' gray background, read-only primary key
                 .Columns(0).DefaultCellStyle.BackColor = Color.LightGray
@@ -197,7 +200,10 @@ Public Class frmOrders4
         Dim msg As DialogResult = MessageBox.Show("Are you sure? Delete this record?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         ' The new-row placeholder cannot be removed, so it is excluded here.
         If msg = Windows.Forms.DialogResult.Yes AndAlso gridCode.CurrentRow IsNot Nothing AndAlso Not gridCode.CurrentRow.IsNewRow Then
-            gridCode.Rows.RemoveAt(gridCode.CurrentRow.Index)
+            ' The bound row itself is deleted, and the grid's pending edit dropped, so that no blank
+            ' row is left for the Save to store.
+            CType(gridCode.CurrentRow.DataBoundItem, DataRowView).Delete()
+            gridCode.BindingContext(gridCode.DataSource).CancelCurrentEdit()
             ' The deletion is saved at once; there is no separate step to confirm it.
             bSave.PerformClick()
         End If

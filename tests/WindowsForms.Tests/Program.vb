@@ -32,6 +32,18 @@ Friend Module Program
         Item.PerformClick()
     End Sub
 
+    ''' <summary>Answers the next message box with Reply, as the user would once it shows.</summary>
+    Friend Sub Answer(Reply As DialogResult)
+        Dim Waiting As New Timer With {.Interval = 50}
+        AddHandler Waiting.Tick, Sub()
+                                     For Each Box In Application.OpenForms.Cast(Of Form)().Where(Function(Shown) Shown.Modal).ToList()
+                                         Waiting.Dispose()
+                                         Box.DialogResult = Reply
+                                     Next
+                                 End Sub
+        Waiting.Start()
+    End Sub
+
     Friend Function Ids(Grid As DataGridView) As Integer()
         Return Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells(0).Value)).ToArray()
     End Function

@@ -57,23 +57,40 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub Orders4_SavesGridEdits_AndCancelDropsUnsavedOnes()
+    Public Sub Orders4_DateCellsEditWithThePicker_SaveKeepsEdits_CancelDropsThemAndKeepsTheColumns()
         Dim Main = StartMain()
         Dim Screen = Open(Of frmOrders4)(Main, Main.ToolStripMenuItem4)
         Dim Grid = Screen.gridCode
-        Assert.IsType(Of DataGridViewComboBoxColumn)(Grid.Columns(1))
-        Assert.IsType(Of CalendarColumn)(Grid.Columns(3))
         Assert.Equal("Customer I D", Grid.Columns(1).DataPropertyName)
 
         Grid.Rows(0).Cells("Ship City").Value = "Paris"
         Screen.bCancel.PerformClick()
-        Assert.Equal("Lyon", Screen.gridCode.Rows(0).Cells("Ship City").Value)
+        Assert.Equal("Lyon", Grid.Rows(0).Cells("Ship City").Value)
+        Screen.bCancel.PerformClick()
+        Assert.Equal("Order I D", Grid.Columns(0).DataPropertyName)
+        Assert.IsType(Of DataGridViewComboBoxColumn)(Grid.Columns(1))
+        Assert.IsType(Of CalendarColumn)(Grid.Columns(3))
 
         Grid.Rows(1).Cells("Ship City").Value = "Namur"
-        Grid.Rows(1).Cells(3).Value = #3/4/1997#
+        Grid.CurrentCell = Grid.Rows(1).Cells(3)
+        Grid.BeginEdit(True)
+        Dim Picker = Assert.IsType(Of CalendarEditingControl)(Grid.EditingControl)
+        Assert.Equal(#7/9/1996#, Picker.Value)
+        Picker.Value = #3/4/1997#
         Screen.bSave.PerformClick()
         Assert.Equal("Namur", Main.Orders.Rows(1)("Ship City"))
         Assert.Equal(#3/4/1997#, Main.Orders.Rows(1)("Order Date"))
+    End Sub
+
+    <Fact>
+    Public Sub Orders4_DeleteAnsweredYesRemovesTheOrder_AndStoresNoBlankOne()
+        Dim Main = StartMain()
+        Dim Screen = Open(Of frmOrders4)(Main, Main.ToolStripMenuItem4)
+
+        Screen.gridCode.CurrentCell = Screen.gridCode.Rows(9).Cells(8)
+        Answer(DialogResult.Yes)
+        Screen.bDelete.PerformClick()
+        Assert.Equal(Enumerable.Range(10251, 9), Main.Orders.AsEnumerable().Select(Function(Row) Row.Field(Of Integer)("Order I D")))
     End Sub
 
     <Fact>
