@@ -11,10 +11,10 @@ Public Class NorthwindData
     ''' happens when the grid has no columns.
     ''' </summary>
     Public Sub ExportToExcel(ByVal Type As String, ByVal Head As String, ByVal Grid As DataGridView)
+        Dim xlApp As Excel.Application = Nothing
         Try
             If Grid.ColumnCount > 0 Then
                 ' CREATE OBJECTS
-                Dim xlApp As Excel.Application
                 ' Excel stays hidden while the sheet is filled, then is shown and left open for
                 ' the user.
                 xlApp = CreateObject("Excel.Application")
@@ -64,7 +64,10 @@ Public Class NorthwindData
                 xlApp = Nothing
                 xlSheet = Nothing
             End If
-        Catch
+        Catch ex As Exception
+            ' Excel is shown with what it holds so far, so that no hidden instance is left running.
+            If xlApp IsNot Nothing Then xlApp.Visible = True
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
     End Sub
 
@@ -74,10 +77,10 @@ Public Class NorthwindData
     ''' grid has no columns.
     ''' </summary>
     Public Sub ExportToWord(ByVal Type As String, ByVal Head As String, ByVal Grid As DataGridView)
+        Dim wdApp As Word.Application = Nothing
         Try
             If Grid.ColumnCount > 0 Then
                 ' CREATE OBJECTS
-                Dim wdApp As Word.Application
                 wdApp = CreateObject("Word.Application")
                 wdApp.Visible = False
                 Dim wdDoc As Word.Document = wdApp.Documents.Add
@@ -108,7 +111,10 @@ Public Class NorthwindData
                 wdApp.Visible = True
                 wdApp = Nothing
             End If
-        Catch
+        Catch ex As Exception
+            ' Word is shown with what it holds so far, so that no hidden instance is left running.
+            If wdApp IsNot Nothing Then wdApp.Visible = True
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
     End Sub
 
@@ -151,16 +157,15 @@ Public Class NorthwindData
             ' SAVE AND DISPLAY
             Dim strTemp As String = System.IO.Path.GetTempPath()
             Dim strTempFileName As String
-            ' The name comes from the current second and millisecond. For example, second 7 and
-            ' millisecond 45 give "745.pdf".
-            strTempFileName = strTemp & "\" & Date.Now.Second.ToString & Date.Now.Millisecond.ToString & ".pdf"
+            ' The name comes from the current second and millisecond, in two and three digits. For
+            ' example, second 7 and millisecond 45 give "07045.pdf".
+            strTempFileName = strTemp & "\" & Date.Now.Second.ToString("00") & Date.Now.Millisecond.ToString("000") & ".pdf"
             pdfRenderer.Save(strTempFileName)
             ' Opens the file in the program registered for .pdf files.
             System.Diagnostics.Process.Start(strTempFileName)
 
         Catch ex As System.Exception
-            Console.WriteLine(ex.Message)
-            Console.ReadLine()
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
     End Sub
 

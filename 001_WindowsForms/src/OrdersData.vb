@@ -162,7 +162,7 @@ Public Class OrdersData
             Select Case rowGrid.RowState
                 Case DataRowState.Added
                     ' A row saved before it was left has not had its key from the grid yet.
-                    If IsDBNull(rowGrid("Order I D")) Then rowGrid("Order I D") = frmMain.Orders.AsEnumerable().Max(Function(rowOrders) rowOrders.Field(Of Integer)("Order I D")) + 1
+                    If IsDBNull(rowGrid("Order I D")) Then rowGrid("Order I D") = frmMain.Orders.AsEnumerable().Select(Function(rowOrders) rowOrders.Field(Of Integer)("Order I D")).DefaultIfEmpty().Max() + 1
                     frmMain.Orders.Rows.Add(rowGrid.ItemArray)
                 Case DataRowState.Modified
                     Find(rowGrid.Field(Of Integer)("Order I D", DataRowVersion.Original)).ItemArray = rowGrid.ItemArray

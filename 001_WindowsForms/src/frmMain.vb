@@ -39,15 +39,14 @@ Public Class frmMain
 
 #Region "Methods"
     ''' <summary>
-    ''' Every call sets all five flags to True. The IsDirty argument is never read, so passing False
-    ''' does not clear anything.
+    ''' Every call sets all five flags to the IsDirty argument, so passing False clears them.
     ''' </summary>
     Public Sub IsDirty(ByVal IsDirty As Boolean)
-        IsDirty_Order = True
-        IsDirty_Order1 = True
-        IsDirty_Order2 = True
-        IsDirty_Order3 = True
-        IsDirty_Order4 = True
+        IsDirty_Order = IsDirty
+        IsDirty_Order1 = IsDirty
+        IsDirty_Order2 = IsDirty
+        IsDirty_Order3 = IsDirty
+        IsDirty_Order4 = IsDirty
     End Sub
 #End Region
 

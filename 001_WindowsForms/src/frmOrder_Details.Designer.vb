@@ -399,7 +399,7 @@ Partial Class frmOrder_Details
         '
         Me.nudQuantity.Dock = System.Windows.Forms.DockStyle.Fill
         Me.nudQuantity.Location = New System.Drawing.Point(226, 66)
-        Me.nudQuantity.Maximum = New Decimal(New Integer() {10000000, 0, 0, 0})
+        Me.nudQuantity.Maximum = New Decimal(New Integer() {32767, 0, 0, 0})
         Me.nudQuantity.Name = "nudQuantity"
         Me.nudQuantity.Size = New System.Drawing.Size(194, 23)
         Me.nudQuantity.TabIndex = 4

@@ -91,7 +91,7 @@ Public Class frmOrder_Details
         Me.Cursor = Cursors.WaitCursor
         Try
             ' The grid is unbound first, so LoadGridCode(False) just empties it. Any error below
-            ' is swallowed and leaves the grid empty.
+            ' is shown and leaves the grid empty.
             gridCode.DataSource = Nothing
             If load = True Then
                 With gridCode
@@ -110,16 +110,17 @@ Public Class frmOrder_Details
                     End If
                 End With
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
 
-    Public Sub gridCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridCode.Click
+    Public Sub gridCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridCode.Click, gridCode.CurrentCellChanged
         '## Grid Click 
         Try
-            ' With no current row this throws, the error is swallowed, and Row keeps its previous
-            ' value.
+            ' Row follows the current row, whether it moves by mouse, keyboard, sort or reload. With
+            ' no current row this throws, the error is swallowed, and Row keeps its previous value.
             Row = gridCode.CurrentRow.Index
 
         Catch
@@ -158,9 +159,9 @@ Public Class frmOrder_Details
         ' Value must lie within 0 to 10,000,000, or the NumericUpDown throws.
         nudOrderID.Value = OrderID
         ' The next ID is one above the highest ID in frmMain.Order_Details, e.g. 3, 7 and 12 give
-        ' 13. Max needs at least one row there.
+        ' 13; with no line there, 1.
         nudID.Value = (From Details In frmMain.Order_Details _
-                            Select Convert.ToInt32(Details.Item("ID"))).Max() + 1
+                            Select Convert.ToInt32(Details.Item("ID"))).DefaultIfEmpty().Max() + 1
 
         ShowHideTabPages(TPForm, TPGrid)
         ShowToolStripItems("Add")
@@ -260,12 +261,14 @@ Public Class frmOrder_Details
         Me.Cursor = Cursors.WaitCursor
 
         Dim bResults As Boolean = False
+        ' The reload makes the first row current, and so Row, so the row to show again is kept.
+        Dim iSelect As Integer = Row
         Try
             LoadGridCode(True)
             ShowToolStripItems("Cancel")
-            ' After a delete, Row can lie past the last row. The resulting error is caught, and
-            ' Finally still resets the toolbar.
-            gridCode.Rows(Row).Selected = True
+            ' After a delete, iSelect can lie past the last row. The resulting error is caught, Row
+            ' stays on the current row, and Finally still resets the toolbar.
+            gridCode.CurrentCell = gridCode.Rows(iSelect).Cells(0)
             gridCode.FirstDisplayedScrollingRowIndex = Row
             bResults = True
         Catch
@@ -309,8 +312,7 @@ Public Class frmOrder_Details
             .OrderID = Convert.ToInt32(nudOrderID.Value)
             .ProductID = Convert.ToInt32(cbProductID.SelectedValue)
             .UnitPrice = Convert.ToDecimal(nudUnitPrice.Value)
-            ' Convert.ToInt16 throws OverflowException above 32,767, while nudQuantity accepts up
-            ' to 10,000,000.
+            ' nudQuantity accepts at most 32,767, the most that Convert.ToInt16 takes.
             .Quantity = Convert.ToInt16(nudQuantity.Value)
             .Discount = Convert.ToDecimal(nudDiscount.Value)
         End With

@@ -34,7 +34,7 @@ Public Class frmOrders
     Private bEditMode As Boolean = False
     Private bDeleteMode As Boolean = False
     ''' <summary>
-    ''' Index of the selected grid row, set on click and double-click.
+    ''' Index of the grid's current row, set as it moves and on double-click.
     ''' </summary>
     Private iRow As Integer = 0
     ''' <summary>
@@ -191,18 +191,19 @@ Public Class frmOrders
 
                 End If
             End With
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
 
-    Public Sub gridCode_Click(sender As Object, e As EventArgs) Handles gridCode.Click
+    Public Sub gridCode_Click(sender As Object, e As EventArgs) Handles gridCode.Click, gridCode.CurrentCellChanged
         'Returns the clicked gridCode Row
         Try
             ' Row is a position in the grid as it is now, not an OrderID. GetData, UpdateRecord,
-            ' DeleteRecord and GoBack_To_Grid all read Cells(0) at this index. Sorting, filtering
-            ' or reloading can point it at a different order. The Catch covers a grid with no
-            ' current row.
+            ' DeleteRecord and GoBack_To_Grid all read Cells(0) at this index, so it follows the
+            ' current row as the mouse, the keys, a sort or a reload move it. The Catch covers a
+            ' grid with no current row.
             Row = gridCode.CurrentRow.Index
         Catch
         End Try
@@ -233,9 +234,9 @@ Public Class frmOrders
         Call EnableRecord(True)
         cbCustomerID.Select()
         ' The new OrderID is one more than the highest "Order I D" in frmMain.Orders, e.g. 11077
-        ' becomes 11078. nudOrderID is disabled in the designer, so users cannot change this
-        ' value, and SetData saves it as the key.
-        nudOrderID.Value = frmMain.Orders.AsEnumerable().Max(Function(dr) Convert.ToInt32(dr.Item("Order I D"))) + 1
+        ' becomes 11078, or 1 when there is no order. nudOrderID is disabled in the designer, so
+        ' users cannot change this value, and SetData saves it as the key.
+        nudOrderID.Value = frmMain.Orders.AsEnumerable().Select(Function(dr) Convert.ToInt32(dr.Item("Order I D"))).DefaultIfEmpty().Max() + 1
         'Disable the PnlDetail
         PnlDetail.Enabled = False
         ' A new order starts with an empty detail list. PnlDetail is only enabled by Edit, so line
@@ -264,7 +265,9 @@ Public Class frmOrders
                 cbEmployeeID.SelectedValue = Convert.ToInt32(clsOrders.EmployeeID)
                 dtpOrderDate.Value = Convert.ToDateTime(clsOrders.OrderDate)
                 dtpRequiredDate.Value = Convert.ToDateTime(clsOrders.RequiredDate)
-                dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                ' An order not shipped yet has no date; its box is left unticked.
+                If clsOrders.ShippedDate.HasValue Then dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                dtpShippedDate.Checked = clsOrders.ShippedDate.HasValue
                 cbShipVia.SelectedValue = Convert.ToInt32(clsOrders.ShipVia)
                 nudFreight.Value = Convert.ToDecimal(clsOrders.Freight)
                 tbShipName.Text = Convert.ToString(clsOrders.ShipName)
@@ -343,6 +346,7 @@ Public Class frmOrders
         dtpOrderDate.Text = vbNullString
         dtpRequiredDate.Text = vbNullString
         dtpShippedDate.Text = vbNullString
+        dtpShippedDate.Checked = False
         cbShipVia.SelectedIndex = -1
         nudFreight.Value = 0
         tbShipName.Text = vbNullString
@@ -358,12 +362,14 @@ Public Class frmOrders
         'Displays All Records
         Me.Cursor = Cursors.WaitCursor
         Dim bSuccess As Boolean = False
+        ' The reload makes the first row current, and so Row, so the row to show again is kept.
+        Dim iSelect As Integer = Row
         Try
             Call LoadGridCode()
             'GridCode Buttons
             Call ShowToolStripItems("Cancel")
-            'Reselect the Row
-            gridCode.Rows(Row).Selected = True
+            'Reselect the Row; past the last row, after a delete, Row stays on the current row
+            gridCode.CurrentCell = gridCode.Rows(iSelect).Cells(0)
             gridCode.FirstDisplayedScrollingRowIndex = Row
             bSuccess = True
         Catch
@@ -418,7 +424,8 @@ Public Class frmOrders
             ' midnight. Text and parse both use the current culture.
             .OrderDate = If(Not String.IsNullOrEmpty(dtpOrderDate.Text), CDate(dtpOrderDate.Text), Nothing)
             .RequiredDate = If(Not String.IsNullOrEmpty(dtpRequiredDate.Text), CDate(dtpRequiredDate.Text), Nothing)
-            .ShippedDate = If(Not String.IsNullOrEmpty(dtpShippedDate.Text), CDate(dtpShippedDate.Text), Nothing)
+            ' The picker always shows a date, so its tick box tells whether the order has shipped.
+            .ShippedDate = If(dtpShippedDate.Checked, CDate(dtpShippedDate.Text), New Date?)
             .ShipVia = If(Not String.IsNullOrEmpty(cbShipVia.SelectedValue.ToString), cbShipVia.SelectedValue, Nothing)
             .Freight = If(Not String.IsNullOrEmpty(nudFreight.Text), nudFreight.Value, Nothing)
             .ShipName = If(Not String.IsNullOrEmpty(tbShipName.Text), tbShipName.Text, Nothing)
@@ -482,10 +489,10 @@ Public Class frmOrders
             ' SetData refills clsOrders from the form, which GetData loaded from the same grid
             ' row.
             Call SetData(clsOrders)
-            ' Line items are deleted before the order, using the OrderID that GetData gave the
-            ' details view. Only the result of the order delete decides which message is shown.
-            Dim bSuccess As Boolean = clsOrder_DetailsData.Delete(Order_Details.OrderID)
-            bSuccess = clsOrdersData.Delete(clsOrders)
+            ' Line items are deleted once the order is, using the OrderID that GetData gave the
+            ' details view, so a failed order delete keeps them.
+            Dim bSuccess As Boolean = clsOrdersData.Delete(clsOrders)
+            If bSuccess Then bSuccess = clsOrder_DetailsData.Delete(Order_Details.OrderID)
             If bSuccess = True Then
                 'Data Delete Successfully
                 Call GoBack_To_Grid()

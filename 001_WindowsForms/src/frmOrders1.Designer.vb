@@ -588,6 +588,7 @@ Partial Class frmOrders1
         Me.dtpShippedDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpShippedDate.Location = New System.Drawing.Point(569, 66)
         Me.dtpShippedDate.Name = "dtpShippedDate"
+        Me.dtpShippedDate.ShowCheckBox = True
         Me.dtpShippedDate.Size = New System.Drawing.Size(194, 23)
         Me.dtpShippedDate.TabIndex = 5
         '

@@ -181,7 +181,8 @@ Public Class frmOrders1
                     .Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 End If
             End With
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
         Me.Cursor = Cursors.Default
 
@@ -194,12 +195,13 @@ Public Class frmOrders1
 #Region "Show DetailView Form if current row is double-clicked"
 
 
-    Public Sub gridCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gridCode.Click
+    Public Sub gridCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gridCode.Click, gridCode.CurrentCellChanged
 
         'Row is start at index 0
         'When a record is added, updated or deleted the    grid selected row is reset at 'row 0 immediately
         'To prevent possible 'index out of range error' in the   form record is still brief empty
         Try
+            ' Row follows the current row as the mouse, the keys, a sort or a reload move it.
             ' CurrentRow can be Nothing right after a reload. The exception is swallowed, and Row
             ' keeps its previous value.
             Row = Me.gridCode.CurrentRow.Index
@@ -241,7 +243,7 @@ Public Class frmOrders1
         EnableRecord(True)
         Me.cbCustomerID.Select()
         'Get the max number in the column and increment by one
-        Me.nudOrderID.Value = (From row In frmMain.Orders Select Convert.ToInt32(row.Item("Order I D"))).Max() + 1
+        Me.nudOrderID.Value = (From row In frmMain.Orders Select Convert.ToInt32(row.Item("Order I D"))).DefaultIfEmpty().Max() + 1
         ShowHideTabPages(TPForm, TPGrid)
         ShowToolStripItems("Add")
         Me.Cursor = Cursors.Default
@@ -271,6 +273,8 @@ Public Class frmOrders1
                 If clsOrders.OrderDate.HasValue Then Me.dtpOrderDate.Value = Convert.ToDateTime(clsOrders.OrderDate)
                 If clsOrders.RequiredDate.HasValue Then Me.dtpRequiredDate.Value = Convert.ToDateTime(clsOrders.RequiredDate)
                 If clsOrders.ShippedDate.HasValue Then Me.dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                ' The tick box of the shipped date shows whether the order has shipped.
+                Me.dtpShippedDate.Checked = clsOrders.ShippedDate.HasValue
                 Me.cbShipVia.SelectedValue = Convert.ToInt32(clsOrders.ShipVia)
                 Me.nudFreight.Value = Convert.ToDecimal(clsOrders.Freight)
                 Me.tbShipName.Text = Convert.ToString(clsOrders.ShipName)
@@ -351,6 +355,7 @@ Public Class frmOrders1
         Me.dtpOrderDate.Text = Nothing
         Me.dtpRequiredDate.Text = Nothing
         Me.dtpShippedDate.Text = Nothing
+        Me.dtpShippedDate.Checked = False
         Me.cbShipVia.SelectedIndex = -1
         Me.nudFreight.Value = Decimal.Zero
         Me.tbShipName.Text = Nothing
@@ -368,12 +373,15 @@ Public Class frmOrders1
         'Show form's DataTable and set the selected row
         Me.Cursor = Cursors.WaitCursor
         Dim Completed As Boolean = False
+        ' The reload makes the first row current, and so Row, so the row to show again is kept.
+        Dim iSelect As Integer = Row
         Try
             LoadGridCode()
             ShowToolStripItems("Cancel")
-            ' After a delete, Row can point past the last row. The throw is caught, and Finally
-            ' reapplies the Cancel toolbar state only when the reselect did not complete.
-            Me.gridCode.Rows(Row).Selected = True
+            ' After a delete, iSelect can point past the last row. The throw is caught, Row stays
+            ' on the current row, and Finally reapplies the Cancel toolbar state only when the
+            ' reselect did not complete.
+            Me.gridCode.CurrentCell = Me.gridCode.Rows(iSelect).Cells(0)
             Me.gridCode.FirstDisplayedScrollingRowIndex = Row
             Completed = True
         Catch
@@ -446,7 +454,7 @@ Public Class frmOrders1
             .EmployeeID = If(Not String.IsNullOrEmpty(Me.cbEmployeeID.SelectedValue.ToString), Me.cbEmployeeID.SelectedValue, Nothing)
             .OrderDate = If(Not String.IsNullOrEmpty(Me.dtpOrderDate.Text), CDate(Me.dtpOrderDate.Text), Nothing)
             .RequiredDate = If(Not String.IsNullOrEmpty(Me.dtpRequiredDate.Text), CDate(Me.dtpRequiredDate.Text), Nothing)
-            .ShippedDate = If(Not String.IsNullOrEmpty(Me.dtpShippedDate.Text), CDate(Me.dtpShippedDate.Text), Nothing)
+            .ShippedDate = If(Me.dtpShippedDate.Checked, CDate(Me.dtpShippedDate.Text), New Date?)
             .ShipVia = If(Not String.IsNullOrEmpty(Me.cbShipVia.SelectedValue.ToString), Me.cbShipVia.SelectedValue, Nothing)
             .Freight = If(Not String.IsNullOrEmpty(Me.nudFreight.Text), CDec(Me.nudFreight.Value), Nothing)
             .ShipName = If(Not String.IsNullOrEmpty(Me.tbShipName.Text), Me.tbShipName.Text, Nothing)

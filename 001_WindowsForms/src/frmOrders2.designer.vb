@@ -526,6 +526,7 @@ Partial Class frmOrders2
         Me.dtpShippedDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpShippedDate.Location = New System.Drawing.Point(573, 66)
         Me.dtpShippedDate.Name = "dtpShippedDate"
+        Me.dtpShippedDate.ShowCheckBox = True
         Me.dtpShippedDate.Size = New System.Drawing.Size(194, 23)
         Me.dtpShippedDate.TabIndex = 5
         '

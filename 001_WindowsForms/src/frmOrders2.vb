@@ -160,7 +160,8 @@ Public Class frmOrders2
                     .Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 End If
             End With
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
         Cursor = Cursors.Default
     End Sub
@@ -199,8 +200,9 @@ Public Class frmOrders2
 
         clsOrders = clsOrdersData.Select_Record(clsOrders)
 
-        ' If a date is empty it converts to DateTime.MinValue, which the picker rejects. The Catch
-        ' then leaves every later field cleared.
+        ' If an order or required date is empty it converts to DateTime.MinValue, which the picker
+        ' rejects. The Catch then leaves every later field cleared. A missing shipped date is not
+        ' assigned: its tick box shows whether the order has shipped.
         If (clsOrders Is Nothing = False) Then
             Try
                 nudOrderID.Value = Convert.ToInt32(clsOrders.OrderID)
@@ -208,7 +210,8 @@ Public Class frmOrders2
                 cbEmployeeID.SelectedValue = Convert.ToInt32(clsOrders.EmployeeID)
                 dtpOrderDate.Value = Convert.ToDateTime(clsOrders.OrderDate)
                 dtpRequiredDate.Value = Convert.ToDateTime(clsOrders.RequiredDate)
-                dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                If clsOrders.ShippedDate.HasValue Then dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                dtpShippedDate.Checked = clsOrders.ShippedDate.HasValue
                 cbShipVia.SelectedValue = Convert.ToInt32(clsOrders.ShipVia)
                 nudFreight.Value = Convert.ToDecimal(clsOrders.Freight)
                 tbShipName.Text = Convert.ToString(clsOrders.ShipName)
@@ -231,11 +234,11 @@ Public Class frmOrders2
         ClearRecord()
         ShowToolStripItems("Add")
         ' The proposed order ID below is the highest "Order I D" in frmMain.Orders plus one, e.g.
-        ' 11077 gives 11078. Max throws on an empty list, and the field's Maximum is 10,000,000.
+        ' 11077 gives 11078, or 1 with no order. The field's Maximum is 10,000,000.
         cbCustomerID.Select()
 
         '' 1
-        nudOrderID.Value = (From dr_Max In frmMain.Orders Select Convert.ToInt32(dr_Max.Item("Order I D"))).Max + 1
+        nudOrderID.Value = (From dr_Max In frmMain.Orders Select Convert.ToInt32(dr_Max.Item("Order I D"))).DefaultIfEmpty().Max + 1
 
         Cursor = Cursors.Default
     End Sub
@@ -291,6 +294,7 @@ Public Class frmOrders2
         dtpOrderDate.Text = Nothing
         dtpRequiredDate.Text = Nothing
         dtpShippedDate.Text = Nothing
+        dtpShippedDate.Checked = False
         cbShipVia.SelectedIndex = -1
         nudFreight.Value = 0
         tbShipName.Text = Nothing
@@ -314,13 +318,15 @@ Public Class frmOrders2
             LoadGridCode()
             ShowToolStripItems("Cancel")
             ' Row is still the index from before the reload. After an insert or delete it can
-            ' point at a different order, or past the last row, which lands in the Catch.
+            ' point at a different order, or past the last row, which lands in the Catch: Row and
+            ' the entry then follow the current row.
             gridCode.Rows(Row).Selected = True
             gridCode.CurrentCell = gridCode(0, Row)
             gridCode.FirstDisplayedScrollingRowIndex = Row
             gridCode.Focus()
             bExit = True
         Catch
+            gridCode_SelectionChanged(gridCode, EventArgs.Empty)
         Finally
             ' bExit stays False only if a step above threw. In that case the browse state may not
             ' have been set, so it is set here.
@@ -374,7 +380,8 @@ Public Class frmOrders2
 
     ''' <summary>
     ''' Precondition: all three combo boxes have a selection, because SelectedValue is read without
-    ''' a null check. Any other field whose control text is empty is stored as Nothing.
+    ''' a null check. Any other field whose control text is empty is stored as Nothing, and the
+    ''' shipped date only when its box is ticked.
     ''' </summary>
     Private Sub SetData(ByVal clsOrders As Orders)
         ' 1 - OrderID
@@ -388,7 +395,7 @@ Public Class frmOrders2
         ' 5 - RequiredDate
         clsOrders.RequiredDate = If(String.IsNullOrEmpty(dtpRequiredDate.Text) = False, Convert.ToDateTime(dtpRequiredDate.Text), Nothing)
         ' 6 - ShippedDate
-        clsOrders.ShippedDate = If(String.IsNullOrEmpty(dtpShippedDate.Text) = False, Convert.ToDateTime(dtpShippedDate.Text), Nothing)
+        clsOrders.ShippedDate = If(dtpShippedDate.Checked, Convert.ToDateTime(dtpShippedDate.Text), New Date?)
         ' 7 - ShipVia
         clsOrders.ShipVia = If(String.IsNullOrEmpty(cbShipVia.SelectedValue.ToString) = False, cbShipVia.SelectedValue, Nothing)
         ' 8 - Freight

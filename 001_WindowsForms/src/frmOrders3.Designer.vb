@@ -710,6 +710,7 @@ Partial Class frmOrders3
         Me.dtpShippedDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpShippedDate.Location = New System.Drawing.Point(576, 66)
         Me.dtpShippedDate.Name = "dtpShippedDate"
+        Me.dtpShippedDate.ShowCheckBox = True
         Me.dtpShippedDate.Size = New System.Drawing.Size(194, 23)
         Me.dtpShippedDate.TabIndex = 5
         '

@@ -149,7 +149,8 @@ Public Class frmOrders3
                     .Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 End If
             End With
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -202,10 +203,11 @@ Public Class frmOrders3
                 cbEmployeeID.SelectedValue = Convert.ToInt32(clsOrders.EmployeeID)
                 ' If a stored date is missing it converts to DateTime.MinValue, which the picker
                 ' rejects. The Catch then skips the remaining assignments, leaving those fields
-                ' cleared.
+                ' cleared. An order not shipped yet has no shipped date: its box is left unticked.
                 dtpOrderDate.Value = Convert.ToDateTime(clsOrders.OrderDate)
                 dtpRequiredDate.Value = Convert.ToDateTime(clsOrders.RequiredDate)
-                dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                If clsOrders.ShippedDate.HasValue Then dtpShippedDate.Value = Convert.ToDateTime(clsOrders.ShippedDate)
+                dtpShippedDate.Checked = clsOrders.ShippedDate.HasValue
                 cbShipVia.SelectedValue = Convert.ToInt32(clsOrders.ShipVia)
                 ' nudFreight holds up to 4 decimal places and at most 10,000,000.
                 nudFreight.Value = Convert.ToDecimal(clsOrders.Freight)
@@ -223,8 +225,8 @@ Public Class frmOrders3
     End Sub
 
     ''' <summary>
-    ''' The new ID is the highest "Order I D" in frmMain.Orders plus one, e.g. 11077 gives 11078.
-    ''' frmMain.Orders must hold at least one row, because Max throws on an empty sequence.
+    ''' The new ID is the highest "Order I D" in frmMain.Orders plus one, e.g. 11077 gives 11078,
+    ''' or 1 when frmMain.Orders holds no row.
     ''' </summary>
     Private Sub Add()
         Me.Cursor = Cursors.WaitCursor
@@ -237,7 +239,7 @@ Public Class frmOrders3
         cbCustomerID.Select()
 
         'add MaxID + 1
-        nudOrderID.Value = (From r In frmMain.Orders Select Convert.ToInt32(r("Order I D"))).Max() + 1
+        nudOrderID.Value = (From r In frmMain.Orders Select Convert.ToInt32(r("Order I D"))).DefaultIfEmpty().Max() + 1
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -293,6 +295,7 @@ Public Class frmOrders3
         dtpOrderDate.Text = Nothing
         dtpRequiredDate.Text = Nothing
         dtpShippedDate.Text = Nothing
+        dtpShippedDate.Checked = False
         cbShipVia.SelectedIndex = -1
         nudFreight.Value = 0
         tbShipName.Text = Nothing
@@ -311,7 +314,8 @@ Public Class frmOrders3
         Dim GoodUpdate As Boolean = False
         ' Row is not changed here, so after the reload the previously selected index is selected
         ' again. If that index is now past the end, for example after deleting the last row, the
-        ' selection throws and Finally restores the Cancel state.
+        ' selection throws, Row and the entry follow the current row, and Finally restores the
+        ' Cancel state.
         Try
             'load the grid
             LoadGridCode()
@@ -328,6 +332,7 @@ Public Class frmOrders3
             gridCode.Focus()
             GoodUpdate = True
         Catch
+            gridCode_SelectionChanged(gridCode, EventArgs.Empty)
         Finally
             'if for any reason the update failed, display the menu...
             If Not GoodUpdate Then ShowToolStripItems("Cancel")
@@ -373,9 +378,10 @@ Public Class frmOrders3
 
 #Region "7. CRUDS Logic"
     ''' <summary>
-    ''' Blank fields are stored as Nothing. Callers must make sure the three combo boxes have a
-    ''' selection, since SelectedValue.ToString() is called on each. Dates are parsed back from the
-    ''' picker's short-format text, so any time of day is dropped.
+    ''' Blank fields, and a shipped date whose box is not ticked, are stored as Nothing. Callers
+    ''' must make sure the three combo boxes have a selection, since SelectedValue.ToString() is
+    ''' called on each. Dates are parsed back from the picker's short-format text, so any time of
+    ''' day is dropped.
     ''' </summary>
     Private Sub SetData(ByVal clsOrders As Orders)
         With clsOrders
@@ -385,7 +391,7 @@ Public Class frmOrders3
             .EmployeeID = If(Not String.IsNullOrEmpty(cbEmployeeID.SelectedValue.ToString()), CType(cbEmployeeID.SelectedValue, Integer?), Nothing)
             .OrderDate = If(Not String.IsNullOrEmpty(dtpOrderDate.Text), CType(dtpOrderDate.Text, Date?), Nothing)
             .RequiredDate = If(Not String.IsNullOrEmpty(dtpRequiredDate.Text), CType(dtpRequiredDate.Text, Date?), Nothing)
-            .ShippedDate = If(Not String.IsNullOrEmpty(dtpShippedDate.Text), CType(dtpShippedDate.Text, Date?), Nothing)
+            .ShippedDate = If(dtpShippedDate.Checked, CType(dtpShippedDate.Text, Date?), Nothing)
             .ShipVia = If(Not String.IsNullOrEmpty(cbShipVia.SelectedValue.ToString()), CType(cbShipVia.SelectedValue, Integer?), Nothing)
             .Freight = If(Not String.IsNullOrEmpty(nudFreight.Text), CType(nudFreight.Value, Decimal?), Nothing)
             .ShipName = If(Not String.IsNullOrEmpty(tbShipName.Text), tbShipName.Text, Nothing)
@@ -629,7 +635,8 @@ Public Class frmOrders3
     ''' <summary>
     ''' The position box is 1-based and Row is 0-based, so typing 5 selects grid row index 4. Text
     ''' that is not a number, or is out of range, throws; the Catch then leaves the selection as it
-    ''' was.
+    ''' was, puts SelectionChanged back in place, and Row, the position and the entry back on the
+    ''' current row.
     ''' </summary>
     Private Sub SetBindingNavigatorItemPosition()
         'this code hooks up the previous/next buttons with the current row in the grid
@@ -644,6 +651,9 @@ Public Class frmOrders3
                 Display()
             End If
         Catch
+            RemoveHandler gridCode.SelectionChanged, AddressOf gridCode_SelectionChanged
+            AddHandler gridCode.SelectionChanged, AddressOf gridCode_SelectionChanged
+            gridCode_SelectionChanged(gridCode, EventArgs.Empty)
         End Try
         Me.Cursor = Cursors.Default
     End Sub

@@ -74,7 +74,8 @@ Public Class frmOrders4
             LoadShippedDate_DateTimePicker(gridCode)
             gridCode.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ex.GetType().ToString())
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -211,10 +212,10 @@ Public Class frmOrders4
     End Sub
 
     Private Sub gridCode_RowValidated(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridCode.RowValidated
-        ' An empty Orders list or a failed lookup ends in the Catch, leaving the key unset.
+        ' A failed lookup ends in the Catch, leaving the key unset; an empty Orders list gives 1.
         Try
             ' get the next primary key value
-            If newrow = 0 Then newrow = (From rw In frmMain.Orders Select Sequence = Convert.ToInt32(rw("Order I D"))).Max + 1
+            If newrow = 0 Then newrow = (From rw In frmMain.Orders Select Sequence = Convert.ToInt32(rw("Order I D"))).DefaultIfEmpty().Max + 1
             ' set the primary key value into the last row of the datagridview
             If gridCode.Rows(gridCode.Rows.Count - 2).Cells(0).Value.ToString.Trim = "" Then
                 gridCode.Rows(gridCode.Rows.Count - 2).Cells(0).Value = newrow
@@ -230,13 +231,17 @@ Public Class frmOrders4
         Me.Cursor = Cursors.WaitCursor
         Dim msg As DialogResult = MessageBox.Show("Are you sure? Delete this record?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If msg = Windows.Forms.DialogResult.Yes Then
+            ' The grid removes the row after this event; UserDeletedRow then saves.
             e.Cancel = False
-            bSave.PerformClick()
         Else
             ' Cancelling keeps the row in the grid.
             e.Cancel = True
         End If
         Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub gridCode_UserDeletedRow(sender As System.Object, e As System.Windows.Forms.DataGridViewRowEventArgs) Handles gridCode.UserDeletedRow
+        bSave.PerformClick()
     End Sub
 
     Private Sub bCancel_Click(sender As System.Object, e As System.EventArgs) Handles bCancel.Click

@@ -25,8 +25,8 @@ Module Main
   Public clsProductsData As New ProductsData
 
   Public Sub IsDirty(IsDirty As Boolean)
-    IsDirty_Order = True
-    IsDirty_Order1 = True
+    IsDirty_Order = IsDirty
+    IsDirty_Order1 = IsDirty
   End Sub
 
 End Module

@@ -17,6 +17,7 @@ Public Class NorthwindData
     ''' grid. Any other value produces a sheet holding only the title.
     ''' </summary>
     Public Sub ExportToExcel(Type As String, Head As String, Grid As DataGrid, GridRow As DataRowView, RowNum As Integer)
+        Dim exapp As Excel.Application = Nothing
         Try
             Dim Data As DataTable
             If Type = "One" Then
@@ -26,7 +27,7 @@ Public Class NorthwindData
             End If
             ' A grid with no columns opens no Excel instance at all.
             If Data.Columns.Count > 0 Then
-                Dim exapp As Excel.Application = CType(CreateObject("Excel.Application"), Excel.Application)
+                exapp = CType(CreateObject("Excel.Application"), Excel.Application)
                 exapp.Visible = False
                 Dim exwb As Excel.Workbook = exapp.Workbooks.Add
                 Dim exws As Excel.Worksheet = DirectCast(exwb.Worksheets(1), Excel.Worksheet)
@@ -65,7 +66,10 @@ Public Class NorthwindData
                 exapp = Nothing
                 exws = Nothing
             End If
-        Catch
+        Catch ex As Exception
+            ' Excel is shown with what it holds so far, so that no hidden instance is left running.
+            If exapp IsNot Nothing Then exapp.Visible = True
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
     End Sub
 
@@ -78,6 +82,7 @@ Public Class NorthwindData
     ''' document holding only the title.
     ''' </summary>
     Public Sub ExportToWord(Type As String, Head As String, Grid As DataGrid, GridRow As DataRowView, RowNum As Integer)
+        Dim wdapp As Word.Application = Nothing
         Try
             Dim Data As DataTable
             If Type = "One" Then
@@ -87,7 +92,7 @@ Public Class NorthwindData
             End If
             ' A grid with no columns opens no Word instance at all.
             If Data.Columns.Count > 0 Then
-                Dim wdapp As Word.Application = CType(CreateObject("Word.Application"), Word.Application)
+                wdapp = CType(CreateObject("Word.Application"), Word.Application)
                 wdapp.Visible = False
                 Dim wddoc As Word.Document = wdapp.Documents.Add
                 Dim wdhead As Word.Paragraph = wddoc.Paragraphs.Add
@@ -115,7 +120,10 @@ Public Class NorthwindData
                 wdapp.Visible = True
                 wdapp = Nothing
             End If
-        Catch
+        Catch ex As Exception
+            ' Word is shown with what it holds so far, so that no hidden instance is left running.
+            If wdapp IsNot Nothing Then wdapp.Visible = True
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
     End Sub
 
@@ -145,14 +153,13 @@ Public Class NorthwindData
             Dim pdfcreate As New MigraDocCore.Rendering.PdfDocumentRenderer(True)
             pdfcreate.Document = document
             pdfcreate.RenderDocument()
-            ' The name comes from the current second and millisecond. For example, 42 and 7 give
-            ' "427.pdf" in the temp folder.
-            Dim filename As String = Path.GetTempPath() & "\" & DateTime.Now.Second.ToString() & DateTime.Now.Millisecond.ToString() & ".pdf"
+            ' The name comes from the current second and millisecond, in two and three digits. For
+            ' example, 42 and 7 give "42007.pdf" in the temp folder.
+            Dim filename As String = Path.GetTempPath() & "\" & DateTime.Now.Second.ToString("00") & DateTime.Now.Millisecond.ToString("000") & ".pdf"
             pdfcreate.Save(filename)
             Process.Start(filename)
         Catch ex As Exception
-            Console.WriteLine(ex.Message)
-            Console.ReadLine()
+            MessageBox.Show(ex.Message, ex.GetType.ToString)
         End Try
     End Sub
 #End Region

@@ -109,7 +109,8 @@ Public Class frmOrder_Details
         End If
 
         If strHeader = "Discount" Then
-            column.Binding.StringFormat = "{0:N0}"
+            ' A discount may hold a fraction, for example 7.5, so up to two decimals show.
+            column.Binding.StringFormat = "{0:#,0.##}"
             column.ElementStyle = CType(Grid.FindResource("rightAlignment"), Style)
         End If
     End Sub
@@ -127,6 +128,8 @@ Public Class frmOrder_Details
         tbiRefresh.IsEnabled = False
     End Sub
     Private Sub tbiEdit_Click(sender As Object, e As RoutedEventArgs) Handles tbiEdit.Click
+        ' With no line selected, for example on an order without lines, there is nothing to edit.
+        If Grid.SelectedCells.Count = 0 Then Exit Sub
         Call Edit()
         tiDetail.IsSelected = True
         Call InitToolBarItems()
@@ -138,6 +141,7 @@ Public Class frmOrder_Details
         tbiRefresh.IsEnabled = False
     End Sub
     Private Sub tbiDelete_Click(sender As Object, e As RoutedEventArgs) Handles tbiDelete.Click
+        If Grid.SelectedCells.Count = 0 Then Exit Sub
         Call Delete()
         tiDetail.IsSelected = True
         Call InitToolBarItems()
@@ -183,8 +187,8 @@ Public Class frmOrder_Details
         tbiRefresh.IsEnabled = True
     End Sub
     ''' <summary>
-    ''' Requires a selected row: SelectedCells(0) throws when none is selected. The first column
-    ''' must show the ID as plain integer text.
+    ''' Requires a selected row, as Edit and Delete only start with one: SelectedCells(0) throws
+    ''' when none is selected. The first column must show the ID as plain integer text.
     ''' </summary>
     Private Sub GetData()
         Dim Order_Details As Order_Details
@@ -242,9 +246,9 @@ Public Class frmOrder_Details
         ' be changed.
         Call IsReadOnlyRecord(True)
         nudOrderID.Focus()
-        ' The next ID is the largest ID in Main.Order_Details plus one: IDs 10, 11 and 15 give 16.
-        ' Max throws on an empty sequence, so at least one row must exist.
-        nudID.Text = CStr(CInt((From pRow In Main.Order_Details Select Convert.ToInt32(pRow("ID"))).Max() + 1))
+        ' The next ID is the largest ID in Main.Order_Details plus one: IDs 10, 11 and 15 give 16;
+        ' with no line at all, 1.
+        nudID.Text = CStr(CInt((From pRow In Main.Order_Details Select Convert.ToInt32(pRow("ID"))).DefaultIfEmpty().Max() + 1))
         ' Order ID is fixed to this screen's order and can't be typed.
         nudOrderID.IsEnabled = False
         nudOrderID.Text = Convert.ToString(OrderID)
@@ -412,7 +416,8 @@ Public Class frmOrder_Details
     End Function
     ''' <summary>
     ''' Rejects any typed character that is not a digit, so a decimal point or minus sign cannot be
-    ''' typed. Pasted text does not raise PreviewTextInput.
+    ''' typed, except the decimal separator in the price and the discount. Pasted text does not
+    ''' raise PreviewTextInput.
     ''' </summary>
     Private Sub nudID_PreviewTextInput(sender As Object, e As TextCompositionEventArgs) Handles nudID.PreviewTextInput
         If Not Char.IsDigit(CChar(e.Text)) Then
@@ -425,7 +430,7 @@ Public Class frmOrder_Details
         End If
     End Sub
     Private Sub nudUnitPrice_PreviewTextInput(sender As Object, e As TextCompositionEventArgs) Handles nudUnitPrice.PreviewTextInput
-        If Not Char.IsDigit(CChar(e.Text)) Then
+        If Not Char.IsDigit(CChar(e.Text)) AndAlso e.Text <> Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then
             e.Handled = True
         End If
     End Sub
@@ -435,7 +440,7 @@ Public Class frmOrder_Details
         End If
     End Sub
     Private Sub nudDiscount_PreviewTextInput(sender As Object, e As TextCompositionEventArgs) Handles nudDiscount.PreviewTextInput
-        If Not Char.IsDigit(CChar(e.Text)) Then
+        If Not Char.IsDigit(CChar(e.Text)) AndAlso e.Text <> Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then
             e.Handled = True
         End If
     End Sub
@@ -467,7 +472,9 @@ Public Class frmOrder_Details
                 ' Resetting to Export lets the same format be chosen again. This raises
                 ' SelectionChanged once more, and no branch matches.
                 cbiExport.IsSelected = True
-            Catch
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, ex.GetType.ToString)
+                cbiExport.IsSelected = True
             Finally
             End Try
         End Using

@@ -204,6 +204,8 @@ Public Class frmOrders
 
   Private Sub tbiEdit_Click(sender As Object, e As RoutedEventArgs) Handles tbiEdit.Click
 
+    ' With no order selected, for example after a search that found none, there is nothing to edit.
+    If Grid.SelectedCells.Count = 0 Then Exit Sub
     Edit()
     tiDetail.IsSelected = True
     InitToolBarItems()
@@ -218,6 +220,7 @@ Public Class frmOrders
 
   Private Sub tbiDelete_Click(sender As Object, e As RoutedEventArgs) Handles tbiDelete.Click
 
+    If Grid.SelectedCells.Count = 0 Then Exit Sub
     Delete()
     tiDetail.IsSelected = True
     InitToolBarItems()
@@ -448,8 +451,8 @@ Public Class frmOrders
     IsReadOnlyRecord(True)
     cbCustomerID.Focus()
     ' The new ID is one more than the highest "Order I D" in Main.Orders. For example, a highest
-    ' ID of 11077 gives 11078. Max needs at least one row.
-    nudOrderID.Text = (From dr As DataRow In Main.Orders Select Convert.ToInt32(dr("Order I D"))).Max + 1
+    ' ID of 11077 gives 11078; with no row, 1.
+    nudOrderID.Text = (From dr As DataRow In Main.Orders Select Convert.ToInt32(dr("Order I D"))).DefaultIfEmpty().Max + 1
     Order_Details.LoadGrid(False)
     ' The line items are hidden while adding, because the new order has no ID in the database yet.
     pnlDetail.Visibility = System.Windows.Visibility.Collapsed
@@ -785,7 +788,8 @@ Public Class frmOrders
 
   Private Sub nudFreight_PreviewTextInput(sender As Object, e As TextCompositionEventArgs) Handles nudFreight.PreviewTextInput
 
-    If Not Char.IsDigit(e.Text) Then e.Handled = True
+    ' Freight is an amount, so the decimal separator is taken too.
+    If Not Char.IsDigit(e.Text) AndAlso e.Text <> Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then e.Handled = True
 
   End Sub
 
@@ -821,7 +825,9 @@ Public Class frmOrders
       ' Returning to the "Export" item fires this handler again, but it matches no export branch,
       ' so nothing is exported twice.
       cbiExport.IsSelected = True
-    Catch
+    Catch ex As Exception
+      MessageBox.Show(ex.Message, ex.GetType.ToString)
+      cbiExport.IsSelected = True
     Finally
       If Not wait Is Nothing Then wait.Dispose()
     End Try

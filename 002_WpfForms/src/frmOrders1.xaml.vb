@@ -208,6 +208,8 @@ Class frmOrders1
         tbiRefresh.IsEnabled = False
     End Sub
     Private Sub tbiEdit_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles tbiEdit.Click
+        ' With no order selected, for example after a search that found none, there is nothing to edit.
+        If Grid.SelectedCells.Count = 0 Then Exit Sub
         Edit()
         tiDetail.IsSelected = True
         InitToolBarItems()
@@ -219,6 +221,7 @@ Class frmOrders1
         tbiRefresh.IsEnabled = False
     End Sub
     Private Sub tbiDelete_Click(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles tbiDelete.Click
+        If Grid.SelectedCells.Count = 0 Then Exit Sub
         Delete()
         tiDetail.IsSelected = True
         InitToolBarItems()
@@ -289,8 +292,8 @@ Class frmOrders1
                 '   Load PK values in class variables to send to Select for the search 
                 With clsOrders
                     ' Precondition: a grid row is selected, and Order ID is its first column.
-                    ' The key is read from the first selected cell's displayed text. With no
-                    ' selection this throws, and no Catch in this method handles it.
+                    ' The key is read from the first selected cell's displayed text; Edit and
+                    ' Delete start only with a selection.
                     .OrderID = Convert.ToInt32(TryCast(Grid.SelectedCells.Item(0).Column.GetCellContent(Grid.SelectedItem), TextBlock).Text)
                 End With
 
@@ -395,7 +398,7 @@ Class frmOrders1
         cbCustomerID.Focus()
 
         '   Set the increment next value when adding a new record to avoid blank key value errors (if need be)
-        Me.nudOrderID.Text = (Aggregate r In Main.Orders Into Max(Convert.ToInt32(r("Order I D")))) + 1
+        Me.nudOrderID.Text = (From r In Main.Orders Select Convert.ToInt32(r("Order I D"))).DefaultIfEmpty().Max() + 1
     End Sub
     Private Sub Edit()
 
@@ -680,16 +683,16 @@ Class frmOrders1
         End If
     End Sub
     Private Sub nudFreight_PreviewTextInput(ByVal sender As Object, ByVal e As System.Windows.Input.TextCompositionEventArgs) Handles nudFreight.PreviewTextInput
-        '   Restrict the data entry field to digits only 
-        If Not Char.IsDigit(CChar(e.Text)) Then
+        '   Restrict the data entry field to digits and the decimal separator
+        If Not Char.IsDigit(CChar(e.Text)) AndAlso e.Text <> Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then
             e.Handled = True
         End If
     End Sub
 
     ''' <summary>
     ''' Resetting cbiExport at the end raises this event again. On that pass none of the PDF,
-    ''' Excel or Word items is selected, so nothing is exported twice. Any error from an export
-    ''' is swallowed and the combo box is left on the format chosen.
+    ''' Excel or Word items is selected, so nothing is exported twice. An error from an export is
+    ''' shown, and the combo box set back to Export.
     ''' </summary>
     Private Sub cbExport_SelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Controls.SelectionChangedEventArgs) Handles cbExport.SelectionChanged
         Using New WaitCursor
@@ -723,8 +726,9 @@ Class frmOrders1
 
                 '   Set the ComboBox to the initial value
                 cbiExport.IsSelected = True
-            Catch
-                ' Do nothing for now
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, ex.GetType.ToString)
+                cbiExport.IsSelected = True
             End Try
         End Using
     End Sub

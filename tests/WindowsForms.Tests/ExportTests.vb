@@ -34,6 +34,11 @@ Public Class ExportTests
         Assert.StartsWith(vbTab & "*Order I D*" & vbTab & "*Customer I D*", Many(3))
         Assert.StartsWith(vbTab & "10253" & vbTab & "Hanari Carnes" & vbTab & "Janet", Many(6))
         Assert.Equal(14, Many.Length)
+
+        ' With no row selected, Excel is shown with its heading and the error is told.
+        Grid.ClearSelection()
+        Answer(DialogResult.OK)
+        Assert.Equal(vbTab & "*Orders*", Shown("Excel", Sub() Data.ExportToExcel("One", "Orders", Grid))(1))
     End Sub
 
     <Fact>
@@ -49,6 +54,10 @@ Public Class ExportTests
         Assert.StartsWith("*Order I D*" & vbTab & "*Customer I D*", Many(1))
         Assert.StartsWith("10253" & vbTab & "Hanari Carnes" & vbTab & "Janet", Many(4))
         Assert.Equal(12, Many.Length)
+
+        Grid.ClearSelection()
+        Answer(DialogResult.OK)
+        Assert.Equal("*Orders*", Shown("Word", Sub() Data.ExportToWord("One", "Orders", Grid))(0))
     End Sub
 
     <Fact>
@@ -63,6 +72,8 @@ Public Class ExportTests
     Public Sub Pdf_Many_RendersThePdfWithTheGridsValues()
         Dim Started = Date.Now.AddSeconds(-1)
 
+        ' Under Mono nothing opens a .pdf: the box that says so is answered.
+        Answer(DialogResult.OK)
         Call New NorthwindData().ExportToPdf("Many", "Orders", Grid, Grid.CurrentRow)
 
         Dim Pdf = New DirectoryInfo(Path.GetTempPath()).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= Started).OrderBy(Function(f) f.LastWriteTime).Last()

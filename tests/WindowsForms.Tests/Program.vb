@@ -32,6 +32,11 @@ Friend Module Program
         Item.PerformClick()
     End Sub
 
+    ''' <summary>Raises a control's event through its protected On method, as the control itself does.</summary>
+    Friend Sub Raise(Control As Control, OnEvent As String, Args As EventArgs)
+        Control.GetType().GetMethod(OnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Control, {Args})
+    End Sub
+
     ''' <summary>Answers the next message box with Reply, as the user would once it shows.</summary>
     Friend Sub Answer(Reply As DialogResult)
         Dim Waiting As New Timer With {.Interval = 50}

@@ -16,7 +16,7 @@ Public Class OrdersDataTests
     End Sub
 
     <Fact>
-    Public Sub SelectRecord_Add_Update_Delete_WorkOnMainOrders()
+    Public Sub SelectRecord_Add_Update_Delete_WorkOnMainOrders_AndIsDirtySetsTheReloadFlagsAsAsked()
         Load()
         Dim Data = Main.clsOrdersData
 
@@ -32,6 +32,10 @@ Public Class OrdersDataTests
         Data.Delete(New Orders With {.OrderID = 10261})
         Assert.Equal(10, Main.Orders.Rows.Count)
         Assert.Equal(0, Data.Select_Record(New Orders With {.OrderID = 10261}).OrderID)
+
+        Main.IsDirty(True)
+        Main.IsDirty(False)
+        Assert.False(Main.IsDirty_Order Or Main.IsDirty_Order1)
     End Sub
 
     <Theory>
