@@ -654,11 +654,11 @@ Public Class frmOrders
         SetData(objOrders)
 
 
-        ' Line items for the order are deleted before the order itself. Only the result of the
-        ' order delete decides whether the grid is shown again.
-        Dim result As Boolean = clsOrder_DetailsData.Delete(Order_Details.OrderID)
+        ' Line items for the order are deleted once the order itself is, so a failed order delete
+        ' keeps them.
+        Dim result As Boolean = clsOrdersData.Delete(objOrders)
 
-        result = clsOrdersData.Delete(objOrders)
+        If result Then result = clsOrder_DetailsData.Delete(Order_Details.OrderID)
 
         If result Then
           '
