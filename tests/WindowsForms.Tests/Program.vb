@@ -27,8 +27,7 @@ Friend Module Program
     ''' handle, then the item raises Click. Mono's PerformClick raises only the second.
     ''' </summary>
     Friend Sub Click(Item As ToolStripItem)
-        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-            Invoke(Item.Owner, {New ToolStripItemClickedEventArgs(Item)})
+        Raise(Item.Owner, "OnItemClicked", New ToolStripItemClickedEventArgs(Item))
         Item.PerformClick()
     End Sub
 
