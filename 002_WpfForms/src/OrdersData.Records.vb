@@ -6,13 +6,13 @@ Partial Public Class OrdersData
 
     ''' <summary>
     ''' One joined row of Search: an order with its customer, employee and shipper rows. The
-    ''' compiled comparison filters of OrdersData.Designer.vb read it.
+    ''' compiled comparison filters of OrdersData.Filters.vb read it.
     ''' </summary>
-    Friend Class am(Of TOrders As DataRow, TCustomers As DataRow, TEmployees As DataRow, TShippers As DataRow)
-        Public rowOrders As TOrders
-        Public rowCustomers As TCustomers
-        Public rowEmployees As TEmployees
-        Public rowShippers As TShippers
+    Friend Class SearchRow
+        Public rowOrders As DataRow
+        Public rowCustomers As DataRow
+        Public rowEmployees As DataRow
+        Public rowShippers As DataRow
     End Class
 
     ''' <summary>
@@ -29,8 +29,8 @@ Partial Public Class OrdersData
                        Join rowCustomers In Main.Customers On rowOrders.Field(Of String)("Customer I D") Equals rowCustomers.Field(Of String)("Customer I D")
                        Join rowEmployees In Main.Employees On rowOrders.Field(Of Integer)("Employee I D") Equals rowEmployees.Field(Of Integer)("Employee I D")
                        Join rowShippers In Main.Shippers On rowOrders.Field(Of Integer)("Ship Via") Equals rowShippers.Field(Of Integer)("ShipperID")
-                       Select New am(Of DataRow, DataRow, DataRow, DataRow) With {.rowOrders = rowOrders, .rowCustomers = rowCustomers,
-                                                                                   .rowEmployees = rowEmployees, .rowShippers = rowShippers}
+                       Select New SearchRow With {.rowOrders = rowOrders, .rowCustomers = rowCustomers,
+                                                  .rowEmployees = rowEmployees, .rowShippers = rowShippers}
 
             For Each item In rows.Where(Condition(sField, sCondition, sValue)).ToList()
                 Dim Values As Object() = item.rowOrders.ItemArray
@@ -45,117 +45,117 @@ Partial Public Class OrdersData
         Return Table
     End Function
 
-    Private Shared Function Condition(ByVal sField As String, ByVal sCondition As String, ByVal sValue As String) As Func(Of am(Of DataRow, DataRow, DataRow, DataRow), Boolean)
+    Private Shared Function Condition(ByVal sField As String, ByVal sCondition As String, ByVal sValue As String) As Func(Of SearchRow, Boolean)
         ' The compiled filters cover these field and condition pairs.
         Select Case sCondition & "|" & sField
             Case "More than...|Freight"
-                Dim Compiled As New an.bk With {.ana = CDec(sValue)}
-                Return AddressOf Compiled.anb
+                Dim Filter As New Filters.FreightMoreThan With {.Value = CDec(sValue)}
+                Return AddressOf Filter.Matches
             Case "More than...|Ship Name"
-                Dim Compiled As New an.bl With {.anc = sValue}
-                Return AddressOf Compiled.ane
+                Dim Filter As New Filters.ShipNameMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "More than...|Ship Address"
-                Dim Compiled As New an.bm With {.anf = sValue}
-                Return AddressOf Compiled.ang
+                Dim Filter As New Filters.ShipAddressMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "More than...|Ship City"
-                Dim Compiled As New an.bn With {.anh = sValue}
-                Return AddressOf Compiled.ani
+                Dim Filter As New Filters.ShipCityMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "More than...|Ship Region"
-                Dim Compiled As New an.bo With {.anj = sValue}
-                Return AddressOf Compiled.ank
+                Dim Filter As New Filters.ShipRegionMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "More than...|Ship Postal Code"
-                Dim Compiled As New an.bp With {.anl = sValue}
-                Return AddressOf Compiled.anm
+                Dim Filter As New Filters.ShipPostalCodeMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "More than...|Ship Country"
-                Dim Compiled As New an.bq With {.ann = sValue}
-                Return AddressOf Compiled.ano
+                Dim Filter As New Filters.ShipCountryMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Order I D"
-                Dim Compiled As New an.br With {.anp = CInt(sValue)}
-                Return AddressOf Compiled.anq
+                Dim Filter As New Filters.OrderIDLessThan With {.Value = CInt(sValue)}
+                Return AddressOf Filter.Matches
             Case "Less than...|Customer I D"
-                Dim Compiled As New an.bs With {.anr = sValue}
-                Return AddressOf Compiled.ans
+                Dim Filter As New Filters.CustomerIDLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Employee I D"
-                Dim Compiled As New an.bt With {.ant = sValue}
-                Return AddressOf Compiled.anu
+                Dim Filter As New Filters.EmployeeIDLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Order Date"
-                Dim Compiled As New an.bu With {.anv = CDate(sValue)}
-                Return AddressOf Compiled.anw
+                Dim Filter As New Filters.OrderDateLessThan With {.Value = CDate(sValue)}
+                Return AddressOf Filter.Matches
             Case "Less than...|Required Date"
-                Dim Compiled As New an.bv With {.anx = CDate(sValue)}
-                Return AddressOf Compiled.any
+                Dim Filter As New Filters.RequiredDateLessThan With {.Value = CDate(sValue)}
+                Return AddressOf Filter.Matches
             Case "Less than...|Shipped Date"
-                Dim Compiled As New an.bw With {.anz = CDate(sValue)}
-                Return AddressOf Compiled.aoa
+                Dim Filter As New Filters.ShippedDateLessThan With {.Value = CDate(sValue)}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship Via"
-                Dim Compiled As New an.bx With {.aob = sValue}
-                Return AddressOf Compiled.aoc
+                Dim Filter As New Filters.ShipViaLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Freight"
-                Dim Compiled As New an.bz With {.aod = CDec(sValue)}
-                Return AddressOf Compiled.aoe
+                Dim Filter As New Filters.FreightLessThan With {.Value = CDec(sValue)}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship Name"
-                Dim Compiled As New an.ca With {.aof = sValue}
-                Return AddressOf Compiled.aog
+                Dim Filter As New Filters.ShipNameLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship Address"
-                Dim Compiled As New an.cb With {.aoh = sValue}
-                Return AddressOf Compiled.aoi
+                Dim Filter As New Filters.ShipAddressLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship City"
-                Dim Compiled As New an.cc With {.aoj = sValue}
-                Return AddressOf Compiled.aok
+                Dim Filter As New Filters.ShipCityLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship Region"
-                Dim Compiled As New an.cd With {.aol = sValue}
-                Return AddressOf Compiled.aom
+                Dim Filter As New Filters.ShipRegionLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship Postal Code"
-                Dim Compiled As New an.ce With {.aon = sValue}
-                Return AddressOf Compiled.aoo
+                Dim Filter As New Filters.ShipPostalCodeLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Less than...|Ship Country"
-                Dim Compiled As New an.cf With {.aop = sValue}
-                Return AddressOf Compiled.aoq
+                Dim Filter As New Filters.ShipCountryLessThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Order I D"
-                Dim Compiled As New an.cg With {.aor = CInt(sValue)}
-                Return AddressOf Compiled.aos
+                Dim Filter As New Filters.OrderIDEqualOrMoreThan With {.Value = CInt(sValue)}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Customer I D"
-                Dim Compiled As New an.ch With {.aot = sValue}
-                Return AddressOf Compiled.aou
+                Dim Filter As New Filters.CustomerIDEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Employee I D"
-                Dim Compiled As New an.ci With {.aov = sValue}
-                Return AddressOf Compiled.aow
+                Dim Filter As New Filters.EmployeeIDEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Order Date"
-                Dim Compiled As New an.cj With {.aox = CDate(sValue)}
-                Return AddressOf Compiled.aoy
+                Dim Filter As New Filters.OrderDateEqualOrMoreThan With {.Value = CDate(sValue)}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Required Date"
-                Dim Compiled As New an.ck With {.aoz = CDate(sValue)}
-                Return AddressOf Compiled.apa
+                Dim Filter As New Filters.RequiredDateEqualOrMoreThan With {.Value = CDate(sValue)}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Shipped Date"
-                Dim Compiled As New an.cl With {.apb = CDate(sValue)}
-                Return AddressOf Compiled.apc
+                Dim Filter As New Filters.ShippedDateEqualOrMoreThan With {.Value = CDate(sValue)}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship Via"
-                Dim Compiled As New an.cm With {.apd = sValue}
-                Return AddressOf Compiled.ape
+                Dim Filter As New Filters.ShipViaEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Freight"
-                Dim Compiled As New an.cn With {.apf = CDec(sValue)}
-                Return AddressOf Compiled.apg
+                Dim Filter As New Filters.FreightEqualOrMoreThan With {.Value = CDec(sValue)}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship Name"
-                Dim Compiled As New an.co With {.aph = sValue}
-                Return AddressOf Compiled.api
+                Dim Filter As New Filters.ShipNameEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship Address"
-                Dim Compiled As New an.cp With {.apj = sValue}
-                Return AddressOf Compiled.apk
+                Dim Filter As New Filters.ShipAddressEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship City"
-                Dim Compiled As New an.cq With {.apl = sValue}
-                Return AddressOf Compiled.apm
+                Dim Filter As New Filters.ShipCityEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship Region"
-                Dim Compiled As New an.cr With {.apn = sValue}
-                Return AddressOf Compiled.apo
+                Dim Filter As New Filters.ShipRegionEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship Postal Code"
-                Dim Compiled As New an.cs With {.app = sValue}
-                Return AddressOf Compiled.apq
+                Dim Filter As New Filters.ShipPostalCodeEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or more than...|Ship Country"
-                Dim Compiled As New an.ct With {.apr = sValue}
-                Return AddressOf Compiled.aps
+                Dim Filter As New Filters.ShipCountryEqualOrMoreThan With {.Value = sValue}
+                Return AddressOf Filter.Matches
             Case "Equal or less than...|Order I D"
-                Dim Compiled As New an.cu With {.apt = CInt(sValue)}
-                Return AddressOf Compiled.apu
+                Dim Filter As New Filters.OrderIDEqualOrLessThan With {.Value = CInt(sValue)}
+                Return AddressOf Filter.Matches
         End Select
 
         Select Case sCondition
@@ -178,7 +178,7 @@ Partial Public Class OrdersData
     End Function
 
     ' The value that the grid shows for the field: names for the three keys.
-    Private Shared Function Shown(ByVal item As am(Of DataRow, DataRow, DataRow, DataRow), ByVal sField As String) As Object
+    Private Shared Function Shown(ByVal item As SearchRow, ByVal sField As String) As Object
         Select Case sField
             Case "Customer I D"
                 Return item.rowCustomers("CompanyName")
