@@ -147,8 +147,8 @@ Public Class NorthwindData
                 Catch
                 End Try
             End If
-            Dim t As New PDFform(table, Head, Type)
-            Dim document As Document = t.CreateDocument()
+            Dim PdfForm As New PDFform(table, Head, Type)
+            Dim document As Document = PdfForm.CreateDocument()
             document.UseCmykColor = True
             Dim pdfcreate As New MigraDocCore.Rendering.PdfDocumentRenderer(True)
             pdfcreate.Document = document

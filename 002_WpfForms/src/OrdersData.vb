@@ -33,43 +33,43 @@ Partial Public Class OrdersData
     Main.Orders.Rows.Add(New Object() {10260, "OTTIK", 4, "1996-07-19 00:00:00.000", "1996-08-16 00:00:00.000", "1996-07-29 00:00:00.000", 1, 10260.0R, "Ottilies Käseladen", "Mehrheimerstr. 369", "Köln", "", "50739", "Germany"})
   End Sub
   Function SelectAll() As DataTable
-    Dim yt As New DataTable
+    Dim Table As New DataTable
 
-    yt.Columns.Add("Order I D", GetType(Integer))
-    yt.Columns.Add("Customer I D", GetType(String))
+    Table.Columns.Add("Order I D", GetType(Integer))
+    Table.Columns.Add("Customer I D", GetType(String))
     ' This column holds the employee's first name, and "Ship Via" holds the shipper's company
     ' name. That is why both are String here, though the source columns are Integer.
-    yt.Columns.Add("Employee I D", GetType(String))
-    yt.Columns.Add("Order Date", GetType(Date))
-    yt.Columns.Add("Required Date", GetType(Date))
-    yt.Columns.Add("Shipped Date", GetType(Date))
-    yt.Columns.Add("Ship Via", GetType(String))
-    yt.Columns.Add("Freight", GetType(Decimal))
-    yt.Columns.Add("Ship Name", GetType(String))
-    yt.Columns.Add("Ship Address", GetType(String))
-    yt.Columns.Add("Ship City", GetType(String))
-    yt.Columns.Add("Ship Region", GetType(String))
-    yt.Columns.Add("Ship Postal Code", GetType(String))
-    yt.Columns.Add("Ship Country", GetType(String))
+    Table.Columns.Add("Employee I D", GetType(String))
+    Table.Columns.Add("Order Date", GetType(Date))
+    Table.Columns.Add("Required Date", GetType(Date))
+    Table.Columns.Add("Shipped Date", GetType(Date))
+    Table.Columns.Add("Ship Via", GetType(String))
+    Table.Columns.Add("Freight", GetType(Decimal))
+    Table.Columns.Add("Ship Name", GetType(String))
+    Table.Columns.Add("Ship Address", GetType(String))
+    Table.Columns.Add("Ship City", GetType(String))
+    Table.Columns.Add("Ship Region", GetType(String))
+    Table.Columns.Add("Ship Postal Code", GetType(String))
+    Table.Columns.Add("Ship Country", GetType(String))
 
     ' These are inner joins, so an order is left out if its customer, employee or shipper has no
     ' match. A key that appears twice in a lookup table repeats the order. A DBNull join key makes
     ' Field(Of Integer) throw.
-    Dim z = From rowOrders In Main.Orders _
+    Dim rows = From rowOrders In Main.Orders _
                 Join rowCustomers In Customers On rowOrders.Field(Of String)("Customer I D") Equals rowCustomers.Field(Of String)("Customer I D") _
                 Join rowEmployees In Employees On rowOrders.Field(Of Integer)("Employee I D") Equals rowEmployees.Field(Of Integer)("Employee I D") _
                 Join rowShippers In Shippers On rowOrders.Field(Of Integer)("Ship Via") Equals rowShippers.Field(Of Integer)("ShipperID") _
                 Select rowOrders, rowCustomers, rowEmployees, rowShippers
 
-    For Each i In z
-            Dim itm = i.rowOrders.Field(Of Integer)("Order I D")
+    For Each i In rows
+            Dim order_id = i.rowOrders.Field(Of Integer)("Order I D")
             Dim company = i.rowCustomers.Field(Of String)("CompanyName")
             Dim employee = i.rowEmployees.Field(Of String)("FirstName")
             ' Reading these as nullable types turns a DBNull cell into Nothing instead of
             ' throwing.
             Dim orders_date = i.rowOrders.Field(Of Date?)("Order Date")
             Dim req_date = i.rowOrders.Field(Of Date?)("Required Date")
-            Dim shiped_date = i.rowOrders.Field(Of Date?)("Shipped Date")
+            Dim shipped_date = i.rowOrders.Field(Of Date?)("Shipped Date")
             Dim shipper = i.rowShippers.Field(Of String)("CompanyName")
             Dim freight = i.rowOrders.Field(Of Decimal?)("Freight")
             Dim Ship_Name = i.rowOrders.Field(Of String)("Ship Name")
@@ -77,14 +77,14 @@ Partial Public Class OrdersData
             Dim city = i.rowOrders.Field(Of String)("Ship City")
             Dim region = i.rowOrders.Field(Of String)("Ship Region")
             Dim postal = i.rowOrders.Field(Of String)("Ship Postal Code")
-            Dim countr = i.rowOrders.Field(Of String)("Ship Country")
+            Dim country = i.rowOrders.Field(Of String)("Ship Country")
 
-            ' The array must follow the column order of yt. The result table has no primary key,
+            ' The array must follow the column order of Table. The result table has no primary key,
             ' so LoadDataRow always adds a new row. Passing True leaves each row Unchanged.
-            yt.LoadDataRow(New Object() {itm, company, employee, orders_date, req_date, shiped_date, shipper, freight, Ship_Name, addr, city, region, postal, countr}, True)
+            Table.LoadDataRow(New Object() {order_id, company, employee, orders_date, req_date, shipped_date, shipper, freight, Ship_Name, addr, city, region, postal, country}, True)
         Next
 
-      Return yt
+      Return Table
   End Function
 
 End Class
